@@ -95,7 +95,7 @@ Public Class RackData
     ''' When bReturnString is True the value comes back formatted by RackFunctions; otherwise it is
     ''' the raw Double boxed as Object.
     ''' </summary>
-    Default Public ReadOnly Property Get_BC_NetNonTypical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_BC_NetNonTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BC_NetNonTypical)
@@ -106,7 +106,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_BC_NetTypical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_BC_NetTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BC_NetTypical)
@@ -117,7 +117,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_BC_GrossNonTypical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_BC_GrossNonTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BC_GrossNonTypical)
@@ -127,7 +127,7 @@ Public Class RackData
 
         End Get
     End Property
-    Public ReadOnly Property get_BC_GrossTypical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property get_BC_GrossTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BC_GrossTypical)
@@ -137,7 +137,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_BTR(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_BTR(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BTR)
@@ -147,7 +147,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_BTRS(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_BTRS(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BTRS)
@@ -162,7 +162,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_SCI_Typical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_SCI_Typical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_SCI_Typical)
@@ -172,7 +172,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property Get_SCI_NonTypical(ByVal bReturnString As Boolean)
+    Public ReadOnly Property Get_SCI_NonTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_SCI_Nontypical)
@@ -186,7 +186,7 @@ Public Class RackData
     ''' Sums every typical tine on one side regardless of index. Any side other than Left or Right
     ''' yields 0.
     ''' </summary>
-    Public ReadOnly Property GetTypicalTinesTotal(ByVal nSide As RackSide, ByVal bReturnString As Boolean)
+    Public ReadOnly Property GetTypicalTinesTotal(ByVal nSide As RackSide, Optional ByVal bReturnString As Boolean = False)
         Get
 
             Dim nTotal As Double = 0
@@ -210,7 +210,7 @@ Public Class RackData
         End Get
     End Property
 
-    Public ReadOnly Property GetNonTypicalTinesTotal(ByVal nSide As RackSide, ByVal bReturnString As Boolean)
+    Public ReadOnly Property GetNonTypicalTinesTotal(ByVal nSide As RackSide, Optional ByVal bReturnString As Boolean = False)
         Get
 
             Dim nTotal As Double = 0
@@ -685,7 +685,7 @@ Public Class RackData
     ''' <summary>
     ''' Returns a formatted difference, or an empty string for item types that have no difference.
     ''' </summary>
-    Public Function GetItemDifference(ByVal RackItem As RackItemType, ByVal Index As Int32)
+    Public Function GetItemDifference(ByVal RackItem As RackItemType, Optional ByVal Index As Int32 = 0)
         Dim nAmount1, nAmount2 As Double
         Dim Antler As RackTines
 
@@ -750,7 +750,7 @@ Public Class RackData
     ''' Returns an Object: a formatted string when bReturnString is True, otherwise a Double. For
     ''' Spread and LongestBeam, sSide and Index are ignored.
     ''' </summary>
-    Public Function GetItem(ByVal RackItem As RackItemType, ByVal Index As Int32, ByVal sSide As RackSide, ByVal bReturnString As Boolean)
+    Public Function GetItem(ByVal RackItem As RackItemType, Optional ByVal Index As Int32 = 0, Optional ByVal sSide As RackSide = RackSide.NONE, Optional ByVal bReturnString As Boolean = False)
 
         Select Case RackItem
 
