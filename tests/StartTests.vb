@@ -1,0 +1,22 @@
+Public Class StartTests
+
+    <Fact>
+    Public Sub StartWithEmptyDBLocationCopiesAppDataAndShowsCurrentDatabase()
+        Ui.Run(Sub()
+                   Global.Caldario.My.MySettings.Default.DBLocation = ""
+                   Global.Caldario.My.MySettings.Default.LastDB = ""
+                   Ui.Shown.Clear()
+                   Dim main As New frmMain
+                   main.Show()
+                   Dim sDBLocation As String = Global.Caldario.My.MySettings.Default.DBLocation
+                   Assert.Equal(Application.LocalUserAppDataPath, sDBLocation)
+                   For Each sFile As String In New String() {"caldario.mdb", "caldario.mdw", "certificate.txt", "rptscorelistL.rdlc", "rptscorelistP.rdlc", "caldario.chm"}
+                       Assert.True(IO.File.Exists(sDBLocation & "\" & sFile), sFile)
+                   Next
+                   Assert.True(IO.Directory.Exists(sDBLocation & "\Images"))
+                   Assert.Equal("Current Database: Caldario", main.lblCurrent.Text)
+                   Assert.Empty(Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
+End Class
