@@ -94,7 +94,7 @@ Public Class HunterInfo
             ' Clearing first means a missing row leaves the ID at -1, and the function then
             ' returns False.
             ClearMe()
-            dsData = cDataAccess.ExecuteReturnDataset("Select ID,HunterName,HarvestDate,HarvestLocation,Species,Category, MyWeapon,CertPic,MyStory from tblHunterInfo where ID = " & nHunterInfoID, "Data")
+            dsData = cDataAccess.ExecuteReturnDataset("Select ID,HunterName,HarvestDate,HarvestLocation,Species,Category, MyWeapon,CertPic,MyStory,Classification from tblHunterInfo where ID = " & nHunterInfoID, "Data")
             If dsData.Tables.Count > 0 Then
                 If dsData.Tables("Data").Rows.Count > 0 Then
                     bHasData = True
@@ -104,11 +104,13 @@ Public Class HunterInfo
                     sName = CStr(dsData.Tables("Data").Rows(0).Item(1))
                     sDate = CStr(dsData.Tables("Data").Rows(0).Item(2))
                     sHarvestLocation = CStr(dsData.Tables("Data").Rows(0).Item(3))
-                    sSpecies = CStr(dsData.Tables("Data").Rows(0).Item(4))
+                    ' Through the property, so that the rack is scored for this species.
+                    Species = CStr(dsData.Tables("Data").Rows(0).Item(4))
                     sCategory = CStr(dsData.Tables("Data").Rows(0).Item(5))
                     sWeapon = CStr(dsData.Tables("Data").Rows(0).Item(6))
                     sCertImage = CStr(dsData.Tables("Data").Rows(0).Item(7))
                     sStory = CStr(dsData.Tables("Data").Rows(0).Item(8))
+                    sClassification = CStr(dsData.Tables("Data").Rows(0).Item(9))
                 End If
             End If
             dsData.Dispose()

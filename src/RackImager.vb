@@ -26,7 +26,10 @@ Public Class RackImager
         Try
             'Save if we can
             If m_Image Is Nothing Then Return False
-            m_Image.Save(sFileName)
+            ' Written through a file stream, as PNG, the format Image.Save gives a new bitmap.
+            Using fs As New IO.FileStream(sFileName, IO.FileMode.Create)
+                m_Image.Save(fs, System.Drawing.Imaging.ImageFormat.Png)
+            End Using
             If IO.File.Exists(sFileName) = True Then
                 Return True
             Else
@@ -227,7 +230,7 @@ Public Class RackImager
                 Dim iDr2D As Graphics
 
                 'load our original image
-                iImg = System.Drawing.Image.FromFile(sFileName)
+                iImg = System.Drawing.Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sFileName)))
 
                 'declare our variables
                 Dim nTmpHeight As Integer

@@ -58,7 +58,7 @@ Imports System.Configuration.Install
         eventHandled1 = False
         ' Cut the assembly path back to its folder so both installers resolve beside it, e.g.
         ' "C:\Rack\Caldario.exe" becomes "C:\Rack".
-        i = myString.LastIndexOf("\"c)
+        i = myString.LastIndexOf(IO.Path.DirectorySeparatorChar)
         myString = myString.Substring(0, i)
 
         Try

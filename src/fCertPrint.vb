@@ -1082,7 +1082,7 @@ Public Class fCertPrint
                 sBG = rackSmall.Image
 
 
-                sBG.Save(My.MySettings.Default.DBLocation & "\CertBackground.jpg")
+                rackSmall.SaveToFile(My.MySettings.Default.DBLocation & "\CertBackground.jpg")
                 sBackgroundPic = My.MySettings.Default.DBLocation & "\CertBackground.jpg"
             Else
                 sBackgroundPic = ""
@@ -1310,11 +1310,10 @@ Public Class fCertPrint
     End Sub
 
     ''' <summary>
-    ''' Hide keeps the form instance and its handle, so showing it again does not raise Load and
-    ''' nothing is reloaded from settings.
+    ''' Closing, not hiding, ends the dialog, so that the windows it disabled are enabled again.
     ''' </summary>
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -1428,6 +1427,8 @@ Public Class fCertPrint
 
         Dim sDB As String = gsCurrentDB
         Try
+            ' The defaults live in Caldario.mdb, where SetScoreCheckBoxes reads them.
+            gsCurrentDB = "Caldario.mdb"
             Dim sSQL As String
             Dim clsData As clsDataAccess
             Dim bAffected As Integer

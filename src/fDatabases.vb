@@ -10,8 +10,8 @@ Public Class fDatabases
         End Get
     End Property
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        ' Hide keeps the form, and with it SelectedDB, available to the caller.
-        Me.Hide()
+        ' Closing keeps the form, and with it SelectedDB, available to the caller.
+        Me.Close()
     End Sub
 
     Private Sub fDatabases_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -32,7 +32,7 @@ Public Class fDatabases
                 If sFile.EndsWith(".mdb", StringComparison.OrdinalIgnoreCase) Then
                     ' Strips the folder and the extension, so "DBLocation\Smith.mdb" is listed as
                     ' "Smith".
-                    lstDB.Items.Add(sFile.Replace(My.MySettings.Default.DBLocation & "\", "").Replace(".mdb", ""))
+                    lstDB.Items.Add(IO.Path.GetFileName(sFile).Replace(".mdb", ""))
                 End If
             Next
         Catch ex As Exception
@@ -95,7 +95,7 @@ Public Class fDatabases
 
             lblCurrent.Text = "Current Database: " & gsCurrentDB.Replace(".mdb", "")
 
-            Me.Hide()
+            Me.Close()
         Catch ex As Exception
             handleError(ex)
         End Try
@@ -168,8 +168,12 @@ Public Class fDatabases
             If System.IO.File.Exists(My.MySettings.Default.DBLocation & "\" & FileName & ".mdb") Then
                 Me.sDB = FileName & ".mdb"
 
-                ' remove data from the database 
+                ' remove data from the new database: clsDataAccess opens gsCurrentDB, so it points
+                ' there while the connection is made
+                Dim sCurrentDB As String = gsCurrentDB
+                gsCurrentDB = Me.sDB
                 Dim DA As New clsDataAccess
+                gsCurrentDB = sCurrentDB
 
                 DA.ExecuteStatement("Delete  from tblHunterInfo")
                 DA.ExecuteStatement("Delete  from tblPhotos")
@@ -183,7 +187,7 @@ Public Class fDatabases
                 DA.Dispose()
                 DA = Nothing
 
-                Me.Hide()
+                Me.Close()
             Else
                 MsgBox("The file could not be created.", vbOKOnly + vbInformation, "Caldario")
             End If

@@ -22,9 +22,8 @@ Public Class fEditLists
         dsSpecies = Nothing
         dsCategory = Nothing
         dsClassification = Nothing
-        ' Hide keeps the form instance alive instead of closing it. The datasets are released
-        ' before hiding.
-        Me.Hide()
+        ' The datasets are released before closing.
+        Me.Close()
     End Sub
 
 
@@ -51,15 +50,16 @@ Public Class fEditLists
             dgSpecies.AutoGenerateColumns = False
             ' The select list must keep ID first and supply every field name mapped below.
             dsSpecies = cDataAccess.ExecuteReturnDataset("Select ID, Species,BTR,SCI,BandC from tblSpecies order by Species", "Species")
-            dgSpecies.DataSource = dsSpecies.Tables("Species")
-            ' Columns are mapped by position to the designer order id, Species, BTR, SCI, BandC.
-            ' Reordering the designer columns needs matching changes here.
+            ' Columns are mapped by position to the designer order id, Species, BTR, SCI, BandC,
+            ' before binding, so that the grid fills them. Reordering the designer columns needs
+            ' matching changes here.
             dgSpecies.Columns(0).Visible = False
             dgSpecies.Columns(0).DataPropertyName = "ID"
             dgSpecies.Columns(1).DataPropertyName = "Species"
             dgSpecies.Columns(2).DataPropertyName = "BTR"
             dgSpecies.Columns(3).DataPropertyName = "SCI"
             dgSpecies.Columns(4).DataPropertyName = "BandC"
+            dgSpecies.DataSource = dsSpecies.Tables("Species")
             ' A new clsDataAccess is created for each operation and disposed right after it.
             cDataAccess.Dispose()
             cDataAccess = Nothing

@@ -41,9 +41,8 @@ Public Class fHunterInfo
 
             If Not dsSpecies Is Nothing Then dsSpecies.Dispose()
             dsSpecies = Nothing
-            ' Hide keeps the form instance alive. With no control box, Continue is the only way to
-            ' leave the window.
-            Me.Hide()
+            ' With no control box, Continue is the only way to leave the window.
+            Me.Close()
         Catch ex As Exception
             handleError(ex)
         End Try

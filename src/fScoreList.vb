@@ -9,9 +9,8 @@ Public Class fScoreList
     Private dsSpecies As DataSet
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        ' Hiding keeps this instance and its loaded lists alive; FormClosing does not run here, so
-        ' the datasets are disposed only when the form is really closed.
-        Me.Hide()
+        ' FormClosing disposes the loaded lists.
+        Me.Close()
     End Sub
 
     Private Sub fScoreList_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -307,8 +306,8 @@ Public Class fScoreList
                     sScoreHdr(1) = "B & C Net Typical"
                     i = 2
                 Case "B & C GR Non Typical"
-                    sSelect &= ", BC_NonTypical as [Score1]"
-                    sScoreSortOrder = "BC_NonTypical"
+                    sSelect &= ", BC_GrossNonTypical as [Score1]"
+                    sScoreSortOrder = "BC_GrossNonTypical"
                     bShowScore(1) = True
                     sScoreHdr(1) = "B & C" & vbCrLf & "GR Non Typical"
                     i = 2

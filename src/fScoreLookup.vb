@@ -84,7 +84,7 @@ Public Class fScoreLookup
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -143,15 +143,14 @@ Public Class fScoreLookup
     End Sub
 
     ''' <summary>
-    ''' Only exactly one selected row is opened. The form is hidden rather than closed, so its state
-    ''' survives for the next showing.
+    ''' Only exactly one selected row is opened.
     ''' </summary>
     Private Sub SelectRecordAndContinue()
         Try
             If dgList.SelectedRows.Count > 0 Then
                 If dgList.SelectedRows.Count = 1 Then
                     If cHunterInfo.RetrieveHunterRecord(dgList.SelectedRows(0).Cells(0).Value) Then
-                        Me.Hide()
+                        Me.Close()
                     Else
                         MsgBox("Unable to retrieve the record.", MsgBoxStyle.Information, "Caldario")
                     End If

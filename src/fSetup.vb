@@ -28,12 +28,12 @@ Public Class fSetup
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Try
-            'don't save port, hide form
+            'don't save port, close form
             objRackComm = Nothing
-            Me.Hide()
+            Me.Close()
         Catch ex As Exception
             handleError(ex)
-            Me.Hide()
+            Me.Close()
         End Try
     End Sub
 
@@ -46,11 +46,11 @@ Public Class fSetup
                 My.Settings.CommPort = Me.lstPorts.SelectedItem.ToString
                 My.Settings.Save()
                 objRackComm = Nothing
-                Me.Hide()
+                Me.Close()
             End If
         Catch ex As Exception
             handleError(ex)
-            Me.Hide()
+            Me.Close()
         End Try
     End Sub
 
@@ -78,9 +78,9 @@ Public Class fSetup
                 My.Settings.Save()
                 Me.lblSettings.Text = "Current Settings: " & sPort
                 MsgBox("The Caldario was found on " & sPort & ". The setting has been saved.", MsgBoxStyle.Information, "Caldario")
-                'close object and hide
+                'close object and form
                 objRackComm = Nothing
-                Me.Hide()
+                Me.Close()
             Else
                 MsgBox("The caldario could not be located. Please make sure the device is connected and turned on by pressing on of the buttons on the device.", MsgBoxStyle.Information, "Caldario")
             End If

@@ -32,6 +32,8 @@ Public Module Ui
                          steps()
                      Catch ex As Exception
                          failure = ex
+                     Finally
+                         OnModal = Nothing
                      End Try
                      done.Set()
                  End Sub)
@@ -48,27 +50,37 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>
+    ''' Each modal window is answered from the message loop rather than inside the timer's tick, so
+    ''' that the timer keeps ticking for a window that the answer opens in turn.
+    ''' </summary>
     Private Sub AnswerModals(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
-            Try
-                Dim buttons As List(Of Button) = f.Controls.OfType(Of Button).ToList()
-                If f.GetType().Name = "MessageBoxForm" Then
-                    Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                    Dim yes As Button = buttons.FirstOrDefault(Function(b) b.DialogResult = DialogResult.Yes)
-                    If yes Is Nothing Then yes = buttons.FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK)
-                    yes.PerformClick()
-                ElseIf f.GetType().Assembly Is GetType(Interaction).Assembly Then
-                    f.Controls.OfType(Of TextBox).First().Text = InputText
-                    buttons.First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
-                ElseIf OnModal IsNot Nothing Then
-                    OnModal(f)
-                End If
-            Finally
-                Handled.Remove(f)
-            End Try
+            Console.Error.WriteLine("MODAL: " & f.GetType().FullName & " " & String.Join(",", f.Controls.Cast(Of Control).Select(Function(c) c.GetType().Name & ":" & c.Text)))
+            f.BeginInvoke(New Action(Of Form)(AddressOf Answer), f)
         Next
+    End Sub
+
+    Private Sub Answer(ByVal f As Form)
+        Try
+            Dim buttons As List(Of Button) = f.Controls.OfType(Of Button).ToList()
+            If f.GetType().Name = "MessageBoxForm" Then
+                Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                Console.Error.WriteLine("MSGBOX: " & Shown.Last())
+                Dim yes As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                If yes Is Nothing Then yes = buttons.First(Function(b) b.Text.Replace("&", "") = "OK")
+                yes.PerformClick()
+            ElseIf f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any() Then
+                f.Controls.OfType(Of TextBox).First().Text = InputText
+                buttons.First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+            ElseIf OnModal IsNot Nothing Then
+                OnModal(f)
+            End If
+        Finally
+            Handled.Remove(f)
+        End Try
     End Sub
 
     ''' <summary>
@@ -80,5 +92,46 @@ Public Module Ui
         Global.Caldario.My.MySettings.Default.DBLocation = sDir
         Global.Caldario.My.MySettings.Default.LastDB = ""
         Return sDir
+    End Function
+
+    ''' <summary>
+    ''' Starts the program on a new DBLocation, as a first start there: the main window's Load copies
+    ''' the AppData files and opens Caldario.mdb.
+    ''' </summary>
+    Public Function StartProgram() As frmMain
+        NewDBLocation()
+        Shown.Clear()
+        Dim main As New frmMain
+        main.Show()
+        Return main
+    End Function
+
+    ''' <summary>
+    ''' Raises a control's event as a user's action does, through its protected On... method.
+    ''' </summary>
+    Public Sub Raise(ByVal target As Control, ByVal sOnMethod As String, ByVal e As EventArgs)
+        Dim m As MethodInfo = target.GetType().GetMethod(sOnMethod, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing)
+        m.Invoke(target, New Object() {e})
+    End Sub
+
+    ''' <summary>
+    ''' Runs a query on the current database through the program's clsDataAccess.
+    ''' </summary>
+    Public Function Query(ByVal sSql As String) As DataTable
+        Dim da As New clsDataAccess
+        Dim ds As DataSet = da.ExecuteReturnDataset(sSql, "Result")
+        da.Dispose()
+        Return ds.Tables("Result")
+    End Function
+
+    Public Function WritePhoto(ByVal color As Drawing.Color) As String
+        Dim sFile As String = IO.Path.GetTempFileName()
+        Using bmp As New Drawing.Bitmap(40, 30)
+            Using g As Drawing.Graphics = Drawing.Graphics.FromImage(bmp)
+                g.Clear(color)
+            End Using
+            bmp.Save(sFile, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Return sFile
     End Function
 End Module

@@ -1,0 +1,107 @@
+Public Class DatabaseTests
+
+    ''' <summary>
+    ''' The hunter entry's save of a whitetail record for Jane Smith, with one photo.
+    ''' </summary>
+    Private Shared Sub SaveSmithRecord()
+        cHunterInfo = New HunterInfo
+        cHunterInfo.objRackData = Racks.Whitetail()
+        cHunterInfo.HunterName = "Jane Smith"
+        cHunterInfo.HDate = "10/05/2026"
+        cHunterInfo.Species = "Whitetail Deer"
+        cHunterInfo.Weapon = "Rifle"
+        cHunterInfo.HarvestLocation = "Pine Ridge"
+        cHunterInfo.Category = "Adult"
+        cHunterInfo.Classification = "Hunter Harvest"
+        cHunterInfo.Story = "It's a first buck."
+        cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
+        cHunterInfo.SaveInformation()
+    End Sub
+
+    Private Shared Function Lookup(ByVal sName As String, ByVal sDate As String) As fScoreLookup
+        Dim lookupForm As New fScoreLookup
+        lookupForm.Show()
+        lookupForm.txtHunterName.Text = sName
+        lookupForm.dDate.Text = sDate
+        Ui.Raise(lookupForm.txtHunterName, "OnKeyUp", New KeyEventArgs(Keys.H))
+        Return lookupForm
+    End Function
+
+    <Fact>
+    Public Sub SavedRecordIsFoundOpenedWithItsRackAndDeletedWithItsPhotos()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   SaveSmithRecord()
+                   Dim sPhoto As String = CStr(cHunterInfo.GetCertPhoto)
+
+                   Dim lookupForm As fScoreLookup = Lookup("Jan", "10/05/2026")
+                   Assert.Equal(1, lookupForm.dgList.Rows.Count)
+                   Assert.Equal(0, Lookup("Jan", "10/06/2026").dgList.Rows.Count)
+                   lookupForm.dgList.Rows(0).Selected = True
+                   lookupForm.cmdContinue.PerformClick()
+
+                   Assert.Equal("Jane Smith", cHunterInfo.HunterName)
+                   Assert.Equal(New Date(2026, 10, 5), CDate(cHunterInfo.HDate))
+                   Assert.Equal("Pine Ridge", cHunterInfo.HarvestLocation)
+                   Assert.Equal("Hunter Harvest", cHunterInfo.Classification)
+                   Assert.Equal("It's a first buck.", cHunterInfo.Story)
+                   Assert.Equal(sPhoto, cHunterInfo.GetCertPhoto)
+                   Assert.Equal(23.0, cHunterInfo.objRackData.GetItem(RackItemType.Beam, 0, RackSide.Right))
+                   Assert.Equal(3.0, cHunterInfo.objRackData.GetItem(RackItemType.NonTypicalTine, 1, RackSide.Left))
+                   Assert.Equal(118.0, cHunterInfo.objRackData.Get_BTR())
+                   Assert.Equal(127.5, cHunterInfo.objRackData.Get_BC_NetTypical())
+                   Assert.Equal(118.0, CDbl(Ui.Query("Select BTR from tblHunterInfo").Rows(0)(0)))
+
+                   lookupForm = Lookup("Jan", "10/05/2026")
+                   lookupForm.dgList.Rows(0).Selected = True
+                   lookupForm.cmdDelete.PerformClick()
+                   Assert.Equal(0, lookupForm.dgList.Rows.Count)
+                   Assert.False(IO.File.Exists(sPhoto))
+                   Assert.Equal(0, Ui.Query("Select * from tblPhotos").Rows.Count)
+                   Assert.Equal(0, Ui.Query("Select * from tblRackData").Rows.Count)
+                   Assert.Equal({"Are you sure you want to remove the selected records?"}, Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NewDatabaseStartsEmptyAndExitRemembersTheOneSwitchedTo()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   SaveSmithRecord()
+                   Ui.InputText = "Fall Hunt 2.0"
+                   Ui.OnModal = Sub(f As Form)
+                                    Dim dbForm As fDatabases = CType(f, fDatabases)
+                                    dbForm.btnNew.PerformClick()
+                                End Sub
+                   main.btnDatabases.PerformClick()
+                   Assert.Equal("FallHunt20.mdb", gsCurrentDB)
+                   Assert.Equal("Current Database: FallHunt20", main.lblCurrent.Text)
+                   Assert.Equal(0, Ui.Query("Select * from tblHunterInfo").Rows.Count)
+                   Assert.Equal(1L, Ui.Query("Select LastPhotoID from tblLastPhoto").Rows(0)(0))
+                   gsCurrentDB = "Caldario.mdb"
+                   Assert.Equal(1, Ui.Query("Select * from tblHunterInfo").Rows.Count)
+                   gsCurrentDB = "FallHunt20.mdb"
+
+                   main.btnExit.PerformClick()
+                   Dim nextStart As New frmMain
+                   nextStart.Show()
+                   Assert.Equal("Current Database: FallHunt20", nextStart.lblCurrent.Text)
+                   nextStart.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RenamingACategoryInEditListsReachesItsTable()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim lists As New fEditLists
+                   lists.Show()
+                   Dim row As DataGridViewRow = lists.dgCategory.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Youth")
+                   row.Cells(1).Value = "Junior"
+                   Assert.Equal({"Adult", "Junior", "Senior"}, Ui.Query("Select Category from tblCategory order by Category").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+                   lists.Dispose()
+                   main.Dispose()
+               End Sub)
+    End Sub
+End Class
