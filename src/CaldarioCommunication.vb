@@ -143,7 +143,7 @@ Public Class CaldarioCommunication
                         ' here. Any non-digit character, such as a letter or a space, throws; the
                         ' Catch then raises CommError and returns False for this line.
                         dbl = sTmp.Substring(iCounter, 1)
-                        iCheckSum = iCheckSum + Not (dbl) + 1
+                        iCheckSum = iCheckSum + (Not (dbl)) + 1
                     Next
                     For iCounter = 0 To sTmp.Length - 1
                         dbl = sTmp.ToString.Substring(iCounter, 1)

@@ -21,7 +21,7 @@ Public Class CaldarioDevice
 
     Private m_Port As String
     Private m_Serial As String
-    Private m_Reply As String
+    Protected m_Reply As String
     Private m_DeviceEnd As String
     Private m_Link As Process
     Private WithEvents m_Line As IO.Ports.SerialPort
@@ -97,6 +97,11 @@ Public Class CaldarioDevice
 
     Public Sub Start()
         m_DeviceEnd = IO.Path.Combine(IO.Path.GetTempPath(), "caldario-device-" & m_Serial)
+        ' Links left by a stand-in that did not stop would otherwise be taken for the new ones.
+        For Each sLink As String In New String() {m_Port, m_DeviceEnd}
+            Dim link As New UnixSymbolicLinkInfo(sLink)
+            If link.Exists AndAlso link.IsSymbolicLink Then link.Delete()
+        Next
         Dim psi As New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & m_Port & " pty,raw,echo=0,link=" & m_DeviceEnd)
         psi.UseShellExecute = False
         m_Link = Process.Start(psi)
