@@ -113,6 +113,7 @@ Namespace Global.System.Data.OleDb
                 Using rdr As SqliteDataReader = cmd.ExecuteReader()
                     Dim dt As New DataTable
                     dt.Load(rdr)
+                    If dt.Rows.Count = 0 Then JetSql.TypeLiteralColumns(CommandText, dt)
                     Return dt.CreateDataReader()
                 End Using
             End Using
@@ -191,6 +192,18 @@ Namespace Global.System.Data.OleDb
             Next
             Return String.Concat(tokens) & sLimit
         End Function
+
+        ''' <summary>
+        ''' Access types a column selected as a number literal ("0 as Score3") by the literal, with
+        ''' or without rows; SQLite can tell its type only from a row, so an empty result gets it here.
+        ''' </summary>
+        Public Shared Sub TypeLiteralColumns(ByVal sSql As String, ByVal dt As DataTable)
+            For Each m As Match In Regex.Matches(sSql, "[\s,](\d+(\.\d+)?)\s+as\s+\[?(\w+)\]?", RegexOptions.IgnoreCase)
+                If dt.Columns.Contains(m.Groups(3).Value) Then
+                    dt.Columns(m.Groups(3).Value).DataType = If(m.Groups(2).Success, GetType(Double), GetType(Long))
+                End If
+            Next
+        End Sub
 
         Private Shared Function IsComparison(ByVal sWord As String) As Boolean
             Return sWord = "=" OrElse sWord = "<" OrElse sWord = ">" OrElse sWord = "<=" OrElse sWord = ">=" OrElse sWord = "<>"

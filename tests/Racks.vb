@@ -35,4 +35,33 @@ Public Module Racks
         IO.File.WriteAllText(sFile, RackFileText)
         Return sFile
     End Function
+    ''' <summary>
+    ''' Saves a record as the hunter entry's Continue does, for this rack with an extra right typical
+    ''' tine 4 of the given length (none when 0), so BTR is 118 plus that length.
+    ''' </summary>
+    Public Sub SaveRecord(ByVal sName As String, ByVal sSpecies As String, ByVal dExtraTine As Double)
+        cHunterInfo = New HunterInfo
+        cHunterInfo.objRackData = Whitetail()
+        If dExtraTine > 0 Then cHunterInfo.objRackData.AddItem(RackItemType.TypicalTine, 4, RackSide.Right, dExtraTine)
+        cHunterInfo.HunterName = sName
+        cHunterInfo.HDate = "10/05/2026"
+        cHunterInfo.Species = sSpecies
+        cHunterInfo.Weapon = "Rifle"
+        cHunterInfo.HarvestLocation = "Pine Ridge"
+        cHunterInfo.Category = "Adult"
+        cHunterInfo.SaveInformation()
+    End Sub
+
+    ''' <summary>
+    ''' The text lines of a PDF that the report renderer wrote.
+    ''' </summary>
+    Public Function PdfText(ByVal sFile As String) As String
+        Dim sPdf As String = Text.Encoding.GetEncoding(28591).GetString(IO.File.ReadAllBytes(sFile))
+        Assert.StartsWith("%PDF-", sPdf)
+        Dim lines As New List(Of String)
+        For Each m As Text.RegularExpressions.Match In Text.RegularExpressions.Regex.Matches(sPdf, "\((.*)\) Tj")
+            lines.Add(m.Groups(1).Value.Replace("\(", "(").Replace("\)", ")").Replace("\\", "\"))
+        Next
+        Return String.Join(vbLf, lines)
+    End Function
 End Module

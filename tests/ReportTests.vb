@@ -1,0 +1,58 @@
+Public Class ReportTests
+
+    <Fact>
+    Public Sub ScoreListPdfRanksTheTopHuntersOfEachSpeciesInTheDateRange()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Racks.SaveRecord("Carl", "Whitetail Deer", 0)
+                   Racks.SaveRecord("Alan", "Whitetail Deer", 2)
+                   Racks.SaveRecord("Beth", "Whitetail Deer", 7)
+                   Racks.SaveRecord("Dana", "Mule Deer", 0)
+                   Dim list As New fScoreList
+                   list.Show()
+                   list.txtTop.Text = "2"
+                   list.cboDateCompare.Text = "Between"
+                   list.dDate1.Text = Today.AddDays(-1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+                   list.dDate2.Text = Today.AddDays(1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+                   list.btnPDF.PerformClick()
+
+                   Dim sText As String = Racks.PdfText(Global.Caldario.My.MySettings.Default.DBLocation & "\ScoreList.pdf")
+                   Dim hunters As List(Of String) = sText.Split(ControlChars.Lf).Where(Function(l) l.Contains(" | Rifle") OrElse l.Contains("Deer")).Select(Function(l) l.Trim().Split("|"c)(0).Trim()).Where(Function(n) n <> "").ToList()
+                   Assert.Equal({"Dana", "Beth", "Alan"}, hunters)
+                   Assert.Contains("rptCriteria:  Score Date between", sText)
+                   list.Close()
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CertificateEmailAttachesThePdfWithTheHunterDetailAndChosenScores()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Racks.SaveRecord("Jane Smith", "Whitetail Deer", 0)
+                   Dim sOutbox As String = Environment.GetEnvironmentVariable("CALDARIO_OUTBOX")
+                   If IO.Directory.Exists(sOutbox) Then IO.Directory.Delete(sOutbox, True)
+                   Ui.OnModal = Sub(f As Form)
+                                    Dim cert As fCertPrint = CType(f, fCertPrint)
+                                    Ui.Raise(cert.chkSCITypical, "OnClick", EventArgs.Empty)
+                                    cert.Button1.PerformClick()
+                                    cert.btnClose.PerformClick()
+                                End Sub
+                   main.btnPrint.PerformClick()
+                   Assert.Empty(Ui.Shown)
+
+                   Dim sText As String = Racks.PdfText(Global.Caldario.My.MySettings.Default.DBLocation & "\Certificate.pdf")
+                   Assert.Contains("Jane Smith | Whitetail Deer, 10/05/2026, Pine Ridge, Adult, Rifle", sText)
+                   Assert.Contains("| BTR | 118  |", sText)
+                   Assert.Contains("| B & C Net Typical | 127 4/8 |", sText)
+                   Assert.DoesNotContain("SCI Typical", sText)
+                   Assert.Contains("Left Beam - | 22 ", sText)
+                   Assert.Equal(False, Ui.Query("Select SCITypical from tblCertScores where Species = 'Whitetail Deer'").Rows(0)(0))
+
+                   Dim sMail As String = IO.File.ReadAllText(IO.Directory.GetFiles(sOutbox, "*.eml").Single())
+                   Assert.Contains("Subject: Caldario Certificate", sMail)
+                   Assert.Contains("filename=""Certificate.pdf""", sMail)
+                   main.Dispose()
+               End Sub)
+    End Sub
+End Class
