@@ -15,6 +15,7 @@ Public Module Ui
     Public ReadOnly Shown As New List(Of String)
     Public InputText As String = ""
     Public OnModal As Action(Of Form)
+    Private ModalFailure As Exception
 
     Public Sub Run(ByVal steps As Action)
         SyncLock Work
@@ -35,6 +36,8 @@ Public Module Ui
                      Finally
                          OnModal = Nothing
                      End Try
+                     If ModalFailure IsNot Nothing Then failure = ModalFailure
+                     ModalFailure = Nothing
                      done.Set()
                  End Sub)
         If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("The UI steps did not finish.")
@@ -58,7 +61,6 @@ Public Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
-            Console.Error.WriteLine("MODAL: " & f.GetType().FullName & " " & String.Join(",", f.Controls.Cast(Of Control).Select(Function(c) c.GetType().Name & ":" & c.Text)))
             f.BeginInvoke(New Action(Of Form)(AddressOf Answer), f)
         Next
     End Sub
@@ -68,7 +70,6 @@ Public Module Ui
             Dim buttons As List(Of Button) = f.Controls.OfType(Of Button).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Console.Error.WriteLine("MSGBOX: " & Shown.Last())
                 Dim yes As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
                 If yes Is Nothing Then yes = buttons.First(Function(b) b.Text.Replace("&", "") = "OK")
                 yes.PerformClick()
@@ -78,6 +79,10 @@ Public Module Ui
             ElseIf OnModal IsNot Nothing Then
                 OnModal(f)
             End If
+        Catch ex As Exception
+            ' A failed check inside a dialog closes it, so that the test ends and reports it.
+            If ModalFailure Is Nothing Then ModalFailure = ex
+            f.Close()
         Finally
             Handled.Remove(f)
         End Try

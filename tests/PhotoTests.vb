@@ -1,0 +1,65 @@
+Public Class PhotoTests
+
+    <Fact>
+    Public Sub HunterEntryShowsViewsAndDeletesPhotosAndContinueSavesTheRecord()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Racks.SaveRecord("Jane Smith", "Mule Deer", 0)
+                   Dim sPhoto As String = cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
+                   Dim sDBLocation As String = Global.Caldario.My.MySettings.Default.DBLocation
+                   Assert.Equal(sDBLocation & "\Images\Caldario_1", sPhoto)
+                   Assert.True(IO.File.Exists(sPhoto))
+                   Dim fullSize As Drawing.Size
+                   Ui.OnModal = Sub(f As Form)
+                                    If TypeOf f Is FullPicture Then
+                                        fullSize = CType(f, FullPicture).vImage.Image.Size
+                                        f.Close()
+                                        Return
+                                    End If
+                                    Dim entry As fHunterInfo = CType(f, fHunterInfo)
+                                    Assert.Equal("Mule Deer", entry.cboSpecies.SelectedValue)
+                                    Assert.Equal(3, entry.cboClassification.Items.Count)
+                                    Dim thumbnail As ImageViewer = entry.flpImages.Controls.OfType(Of ImageViewer).Single()
+                                    Assert.Equal(sPhoto, thumbnail.ImageLocation)
+                                    Ui.Raise(thumbnail, "OnMouseEnter", EventArgs.Empty)
+                                    entry.ViewLargerImageToolStripMenuItem.PerformClick()
+                                    Ui.Raise(thumbnail, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                    Assert.Equal("", cHunterInfo.GetCertPhoto)
+                                    Ui.Raise(thumbnail, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                    Assert.Equal(sPhoto, cHunterInfo.GetCertPhoto)
+                                    entry.DeleteImageToolStripMenuItem.PerformClick()
+                                    Assert.Empty(entry.flpImages.Controls)
+                                    entry.txtWeapon.Text = "Bow"
+                                    entry.btnContinue.PerformClick()
+                                End Sub
+                   Ui.Raise(main.Label11, "OnClick", EventArgs.Empty)
+                   Assert.Equal(New Drawing.Size(40, 30), fullSize)
+                   Assert.False(IO.File.Exists(sPhoto))
+                   Assert.Equal("Bow", main.lblWeaponUsed.Text)
+                   Assert.Equal("Bow", Ui.Query("Select MyWeapon from tblHunterInfo").Rows(0)(0))
+                   Assert.Equal(0, Ui.Query("Select * from tblPhotos").Rows.Count)
+                   Assert.Equal({"Are you sure you want to delete the image?"}, Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CertificatePhotoIsBuiltFromTheAddedPhotoInItsFrame()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Racks.SaveRecord("Jane Smith", "Whitetail Deer", 0)
+                   Dim sPhoto As String = cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
+                   Global.Caldario.My.MySettings.Default.TemplateFrame = "Frame 1"
+                   Dim cert As New fCertPrint
+                   cert.Show()
+                   Dim preview As Drawing.Bitmap = CType(cert.dPBox.Image, Drawing.Bitmap)
+                   Assert.Equal(New Drawing.Size(133, 100), preview.Size)
+                   Assert.Equal(Drawing.Color.Green.ToArgb(), preview.GetPixel(66, 50).ToArgb())
+                   cert.Close()
+                   Assert.Empty(Ui.Shown)
+                   Assert.True(cHunterInfo.RemovePhoto(sPhoto))
+                   Assert.False(IO.File.Exists(sPhoto))
+                   main.Dispose()
+               End Sub)
+    End Sub
+End Class
