@@ -84,6 +84,8 @@ Public Class DatabaseTests
                    gsCurrentDB = "FallHunt20.mdb"
 
                    main.btnExit.PerformClick()
+                   ' The message loop takes Exit's quit message here, as the program's own loop would.
+                   Application.DoEvents()
                    Dim nextStart As New frmMain
                    nextStart.Show()
                    Assert.Equal("Current Database: FallHunt20", nextStart.lblCurrent.Text)
@@ -101,6 +103,28 @@ Public Class DatabaseTests
                    row.Cells(1).Value = "Junior"
                    Assert.Equal({"Adult", "Junior", "Senior"}, Ui.Query("Select Category from tblCategory order by Category").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
                    lists.Dispose()
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DatabasesDeletesAnotherDatabaseButNeverTheMainOne()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim sDBLocation As String = Global.Caldario.My.MySettings.Default.DBLocation
+                   IO.File.Copy(sDBLocation & "\caldario.mdb", sDBLocation & "\Spring.mdb")
+                   Dim dbForm As New fDatabases
+                   dbForm.Show()
+                   Assert.Equal({"caldario", "Spring"}, dbForm.lstDB.Items.Cast(Of String).OrderBy(Function(n) n))
+                   dbForm.lstDB.SelectedItem = "caldario"
+                   dbForm.btnDelete.PerformClick()
+                   dbForm.lstDB.SelectedItem = "Spring"
+                   dbForm.btnDelete.PerformClick()
+                   Assert.True(IO.File.Exists(sDBLocation & "\caldario.mdb"))
+                   Assert.False(IO.File.Exists(sDBLocation & "\Spring.mdb"))
+                   Assert.Equal({"caldario"}, dbForm.lstDB.Items.Cast(Of String))
+                   Assert.Equal({"You cannot delete the main database.", "Are you sure you want to remove the database: Spring"}, Ui.Shown)
+                   dbForm.Close()
                    main.Dispose()
                End Sub)
     End Sub

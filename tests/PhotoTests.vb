@@ -23,6 +23,7 @@ Public Class PhotoTests
                                     Assert.Equal(sPhoto, thumbnail.ImageLocation)
                                     Ui.Raise(thumbnail, "OnMouseEnter", EventArgs.Empty)
                                     entry.ViewLargerImageToolStripMenuItem.PerformClick()
+                                    thumbnail = entry.flpImages.Controls.OfType(Of ImageViewer).Single()
                                     Ui.Raise(thumbnail, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                                     Assert.Equal("", cHunterInfo.GetCertPhoto)
                                     Ui.Raise(thumbnail, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))

@@ -15,6 +15,8 @@ Public Class StartTests
                    Next
                    Assert.True(IO.Directory.Exists(sDBLocation & "\Images"))
                    Assert.Equal("Current Database: Caldario", main.lblCurrent.Text)
+                   Assert.Equal("http://www.antler.example", main.llWeb.Links.Cast(Of LinkLabel.Link).Last().LinkData)
+                   Assert.Equal("mailto:contact@antler.example", main.llEmail.Links.Cast(Of LinkLabel.Link).Last().LinkData)
                    Assert.Empty(Ui.Shown)
                    main.Dispose()
                End Sub)

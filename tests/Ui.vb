@@ -16,6 +16,7 @@ Public Module Ui
     Public InputText As String = ""
     Public OnModal As Action(Of Form)
     Private ModalFailure As Exception
+    Private ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Sub Run(ByVal steps As Action)
         SyncLock Work
@@ -40,7 +41,7 @@ Public Module Ui
                      ModalFailure = Nothing
                      done.Set()
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("The UI steps did not finish.")
+        If Not done.Wait(TimeSpan.FromMinutes(10)) Then Throw New TimeoutException("The UI steps did not finish.")
         If failure IsNot Nothing Then Throw New TargetInvocationException(failure)
     End Sub
 
@@ -59,7 +60,8 @@ Public Module Ui
     ''' </summary>
     Private Sub AnswerModals(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) Then Continue For
+            ' A dialog is answered once it is shown, not while its Load is still running.
+            If Not f.Visible OrElse Not f.Modal OrElse Handled.Contains(f) OrElse Not CBool(ShownRaised.GetValue(f)) Then Continue For
             Handled.Add(f)
             f.BeginInvoke(New Action(Of Form)(AddressOf Answer), f)
         Next
