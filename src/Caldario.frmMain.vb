@@ -515,6 +515,14 @@ Public Class frmMain
 
             Call SetCurrent()
 
+            ' Under Mono the first of the form's controls end up stacked beneath the background
+            ' picture. Bringing the last control to the front once per control keeps their order
+            ' and restacks them as the designer placed them.
+            Dim nControl As Integer
+            For nControl = 1 To Me.Controls.Count
+                Me.Controls(Me.Controls.Count - 1).BringToFront()
+            Next
+
             'zero out stuff
             lblScore2Value.Text = ""
             lblScore1Value.Text = ""
