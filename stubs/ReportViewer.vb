@@ -33,6 +33,25 @@ Namespace Global.Microsoft.Reporting.WinForms
 
         Friend Sub ShowText(ByVal sText As String)
             txtReport.Text = sText
+            txtReport.Select(0, 0)
+        End Sub
+
+        ''' <summary>
+        ''' Shown, the viewer processes its report; a report that cannot be processed shows its
+        ''' errors in the viewer, as the renderer does.
+        ''' </summary>
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            Try
+                m_LocalReport.Refresh()
+            Catch ex As Exception
+                Dim sErrors As String = ""
+                While ex IsNot Nothing
+                    sErrors &= ex.Message & vbCrLf
+                    ex = ex.InnerException
+                End While
+                ShowText(sErrors)
+            End Try
         End Sub
     End Class
 
