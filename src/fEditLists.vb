@@ -238,9 +238,10 @@ Public Class fEditLists
                     Exit Sub
                 End If
 
-                ' Writes only when the current row holds an uncommitted edit. Change events raised
-                ' for other reasons are ignored.
-                If CType(sender, DataGridView).IsCurrentRowDirty Then
+                ' Writes only when the current row holds an edit that is not saved yet. Change events
+                ' raised for other reasons are ignored. Mono clears the dirty flag once the cell is
+                ' committed, so the bound row's own state tells there.
+                If CType(sender, DataGridView).IsCurrentRowDirty Or CType(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem, DataRowView).Row.RowState <> DataRowState.Unchanged Then
 
                     sSpecies = CType(sender, DataGridView).Rows(e.RowIndex).Cells(1).Value.ToString
 

@@ -94,7 +94,7 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub RenamingACategoryInEditListsReachesItsTable()
+    Public Sub RenamingACategoryAndASpeciesInEditListsReachesTheirTables()
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.StartProgram()
                    Dim lists As New fEditLists
@@ -102,6 +102,13 @@ Public Class DatabaseTests
                    Dim row As DataGridViewRow = lists.dgCategory.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Youth")
                    row.Cells(1).Value = "Junior"
                    Assert.Equal({"Adult", "Junior", "Senior"}, Ui.Query("Select Category from tblCategory order by Category").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+
+                   lists.dgSpecies.CurrentCell = lists.dgSpecies.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Elk").Cells(1)
+                   lists.dgSpecies.BeginEdit(True)
+                   lists.dgSpecies.EditingControl.Text = "Elk Wapiti"
+                   lists.dgSpecies.EndEdit()
+                   Dim elk As DataRow = Ui.Query("Select Species, BTR, SCI, BandC from tblSpecies where ID = 4").Rows(0)
+                   Assert.Equal({"Elk Wapiti", False, True, True}, elk.ItemArray)
                    lists.Dispose()
                    main.Dispose()
                End Sub)
