@@ -18,19 +18,13 @@ Public Class InstallerAndHelpTests
 
     <Fact>
     Public Sub HelpHandsTheViewerTheCopiedHelpFile()
-        Dim sRecorded As String = IO.Path.GetTempFileName()
         Dim sViewer As String = IO.Path.GetTempFileName()
-        IO.File.WriteAllText(sViewer, "#!/bin/sh" & vbLf & "printf '%s' ""$1"" > '" & sRecorded & "'" & vbLf)
-        Process.Start("chmod", "+x " & sViewer).WaitForExit()
+        Dim sRecorded As String = Ui.WriteRecorder(sViewer)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", sViewer)
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.StartProgram()
                    main.btnHelp.PerformClick()
-                   Dim dStart As DateTime = DateTime.Now
-                   While IO.File.ReadAllText(sRecorded) = "" AndAlso (DateTime.Now - dStart).TotalSeconds < 10
-                       Threading.Thread.Sleep(100)
-                   End While
-                   Dim sHelpFile As String = IO.File.ReadAllText(sRecorded)
+                   Dim sHelpFile As String = Ui.Recorded(sRecorded, 1).Single()
                    Assert.Equal(Global.Caldario.My.MySettings.Default.DBLocation & "/caldario.chm", sHelpFile)
                    Assert.Equal(IO.File.ReadAllBytes(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AppData", "caldario.chm")), IO.File.ReadAllBytes(sHelpFile))
                    main.Dispose()

@@ -10,6 +10,7 @@ Public Class ReportTests
                    Racks.SaveRecord("Dana", "Mule Deer", 0)
                    Dim list As New fScoreList
                    list.Show()
+                   Dim sLog As String = Ui.NewXdgOpenLog()
                    list.txtTop.Text = "2"
                    list.cboDateCompare.Text = "Between"
                    list.dDate1.Text = Today.AddDays(-1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
@@ -20,6 +21,8 @@ Public Class ReportTests
                    Dim hunters As List(Of String) = sText.Split(ControlChars.Lf).Where(Function(l) l.Contains(" | Rifle") OrElse l.Contains("Deer")).Select(Function(l) l.Trim().Split("|"c)(0).Trim()).Where(Function(n) n <> "").ToList()
                    Assert.Equal({"Dana", "Beth", "Alan"}, hunters)
                    Assert.Contains("rptCriteria:  Score Date between", sText)
+                   Assert.Equal({Global.Caldario.My.MySettings.Default.DBLocation & "/ScoreList.pdf"}, Ui.Recorded(sLog, 1))
+                   Assert.Empty(Ui.Shown)
                    list.Close()
                    main.Dispose()
                End Sub)

@@ -21,4 +21,19 @@ Public Class StartTests
                    main.Dispose()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub WebAndEmailLinksOpenTheirTargetsThroughXdgOpen()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim sLog As String = Ui.NewXdgOpenLog()
+                   Dim click As Action(Of LinkLabel) = Sub(l) Ui.Raise(l, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(l.Links.Cast(Of LinkLabel.Link).Last()))
+                   click(main.llWeb)
+                   Assert.Equal({"http://www.antler.example"}, Ui.Recorded(sLog, 1))
+                   click(main.llEmail)
+                   Assert.Equal({"http://www.antler.example", "mailto:contact@antler.example"}, Ui.Recorded(sLog, 2))
+                   Assert.Empty(Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
 End Class

@@ -16,6 +16,7 @@ Public Module Ui
     Public InputText As String = ""
     Public OnModal As Action(Of Form)
     Private ModalFailure As Exception
+    Private XdgOpenLog As String
     Private ReadOnly ShownRaised As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Public Sub Run(ByVal steps As Action)
@@ -129,6 +130,41 @@ Public Module Ui
         Dim ds As DataSet = da.ExecuteReturnDataset(sSql, "Result")
         da.Dispose()
         Return ds.Tables("Result")
+    End Function
+
+    ''' <summary>
+    ''' Writes a program that appends its first argument, one line a call, to the log it returns.
+    ''' </summary>
+    Public Function WriteRecorder(ByVal sProgram As String) As String
+        Dim sLog As String = IO.Path.GetTempFileName()
+        IO.File.WriteAllText(sProgram, "#!/bin/sh" & vbLf & "printf '%s\n' ""$1"" >> '" & sLog & "'" & vbLf)
+        Mono.Unix.Native.Syscall.chmod(sProgram, Mono.Unix.Native.FilePermissions.ACCESSPERMS)
+        Return sLog
+    End Function
+
+    ''' <summary>
+    ''' The log of a recorder named xdg-open, placed first on PATH at the first call and emptied at each.
+    ''' </summary>
+    Public Function NewXdgOpenLog() As String
+        If XdgOpenLog Is Nothing Then
+            Dim sDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "caldario-test-bin-" & Guid.NewGuid().ToString("N"))
+            IO.Directory.CreateDirectory(sDir)
+            XdgOpenLog = WriteRecorder(IO.Path.Combine(sDir, "xdg-open"))
+            Environment.SetEnvironmentVariable("PATH", sDir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        End If
+        IO.File.WriteAllText(XdgOpenLog, "")
+        Return XdgOpenLog
+    End Function
+
+    ''' <summary>
+    ''' What a recorder has logged, once it holds the given number of lines or 10 s have passed.
+    ''' </summary>
+    Public Function Recorded(ByVal sLog As String, ByVal iLines As Integer) As String()
+        Dim dStart As DateTime = DateTime.Now
+        While IO.File.ReadAllLines(sLog).Length < iLines AndAlso (DateTime.Now - dStart).TotalSeconds < 10
+            Threading.Thread.Sleep(100)
+        End While
+        Return IO.File.ReadAllLines(sLog)
     End Function
 
     Public Function WritePhoto(ByVal color As Drawing.Color) As String
