@@ -48,6 +48,7 @@ Public Class DeviceTests
             device.Stop()
         End Try
         Assert.Equal("", GetDevicePort())
+        Assert.False(New Mono.Unix.UnixSymbolicLinkInfo(sPort).Exists)
     End Sub
 
     <Fact>

@@ -134,7 +134,8 @@ Public Class CaldarioDevice
         Registry.LocalMachine.DeleteSubKeyTree(RegistryKey, False)
         If m_Line IsNot Nothing Then m_Line.Close()
         If m_Link IsNot Nothing AndAlso Not m_Link.HasExited Then
-            m_Link.Kill()
+            ' SIGTERM, so that socat removes its links as it ends.
+            Syscall.kill(m_Link.Id, Signum.SIGTERM)
             m_Link.WaitForExit()
         End If
     End Sub
