@@ -45,18 +45,24 @@ Public Class PhotoTests
     End Sub
 
     <Fact>
-    Public Sub CertificatePhotoIsBuiltFromTheAddedPhotoInItsFrame()
+    Public Sub CertificatePhotoIsBuiltFromTheAddedPhotoWithTheStartsFrameAndInAFrame()
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.StartProgram()
                    Racks.SaveRecord("Jane Smith", "Whitetail Deer", 0)
                    Dim sPhoto As String = cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
-                   Global.Caldario.My.MySettings.Default.TemplateFrame = "Frame 1"
-                   Dim cert As New fCertPrint
-                   cert.Show()
-                   Dim preview As Drawing.Bitmap = CType(cert.dPBox.Image, Drawing.Bitmap)
-                   Assert.Equal(New Drawing.Size(133, 100), preview.Size)
-                   Assert.Equal(Drawing.Color.Green.ToArgb(), preview.GetPixel(66, 50).ToArgb())
-                   cert.Close()
+                   ' First with the frame that the start saved, read back as the next start reads it, then in a frame.
+                   Global.Caldario.My.MySettings.Default.Reload()
+                   For Each sFrame As String In New String() {"None", "Frame 1"}
+                       Assert.Equal(sFrame, Global.Caldario.My.MySettings.Default.TemplateFrame)
+                       Dim cert As New fCertPrint
+                       cert.Show()
+                       Dim preview As Drawing.Bitmap = CType(cert.dPBox.Image, Drawing.Bitmap)
+                       Assert.Equal(New Drawing.Size(133, 100), preview.Size)
+                       Assert.Equal(Drawing.Color.Green.ToArgb(), preview.GetPixel(66, 50).ToArgb())
+                       cert.Close()
+                       Global.Caldario.My.MySettings.Default.TemplateFrame = "Frame 1"
+                   Next
+                   Global.Caldario.My.MySettings.Default.TemplateFrame = "None"
                    Assert.Empty(Ui.Shown)
                    Assert.True(cHunterInfo.RemovePhoto(sPhoto))
                    Assert.False(IO.File.Exists(sPhoto))

@@ -36,4 +36,23 @@ Public Class StartTests
                    main.Dispose()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub StartSavesTheCertificateDesignDefaultsAndKeepsAChangedChoice()
+        Ui.Run(Sub()
+                   Dim settings As Global.Caldario.My.MySettings = Global.Caldario.My.MySettings.Default
+                   Ui.StartProgram().Dispose()
+                   settings.Reload()
+                   Assert.Equal(Drawing.Color.White, settings.CertBGColor)
+                   Assert.Equal(Drawing.Color.Black, settings.CertTxtColor)
+                   Assert.Equal({"CaldarioLogo", "Yes", "1", "None"}, {settings.TemplateGraphic, settings.TemplateIncContact, settings.TemplateLayout, settings.TemplateFrame})
+                   settings.TemplateLayout = "3"
+                   settings.Save()
+                   Ui.StartProgram().Dispose()
+                   settings.Reload()
+                   Assert.Equal("3", settings.TemplateLayout)
+                   settings.TemplateLayout = "1"
+                   settings.Save()
+               End Sub)
+    End Sub
 End Class
