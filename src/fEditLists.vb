@@ -59,6 +59,7 @@ Public Class fEditLists
             dgSpecies.Columns(2).DataPropertyName = "BTR"
             dgSpecies.Columns(3).DataPropertyName = "SCI"
             dgSpecies.Columns(4).DataPropertyName = "BandC"
+            EndRowBeingAdded(dgSpecies)
             dgSpecies.DataSource = dsSpecies.Tables("Species")
             ' A new clsDataAccess is created for each operation and disposed right after it.
             cDataAccess.Dispose()
@@ -80,6 +81,7 @@ Public Class fEditLists
             bFilling = True
             cDataAccess = New clsDataAccess
             dsCategory = cDataAccess.ExecuteReturnDataset("Select ID, Category from tblCategory order by Category", "Category")
+            EndRowBeingAdded(dgCategory)
             dgCategory.DataSource = dsCategory.Tables("Category")
             ' This grid generates its columns from the query, so column 0 is ID and column 1 is
             ' the name, in select order.
@@ -104,6 +106,7 @@ Public Class fEditLists
             bFilling = True
             cDataAccess = New clsDataAccess
             dsClassification = cDataAccess.ExecuteReturnDataset("Select ID, Classification from tblClassification order by Classification", "Classification")
+            EndRowBeingAdded(dgClassification)
             dgClassification.DataSource = dsClassification.Tables("Classification")
             ' Column 0 is the generated ID column and column 1 the name, following the select
             ' order.
@@ -139,11 +142,12 @@ Public Class fEditLists
 
                 cDataAccess = New clsDataAccess
                 ' A blank ID cell marks a new grid row, which is inserted. Otherwise the record
-                ' with that ID is updated.
-                If dgCategory.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
+                ' with that ID is updated. Mono reads the cells of a row being added as Nothing,
+                ' and the typed name is read from the bound row, where the grid has put it.
+                If Convert.ToString(dgCategory.Rows(e.RowIndex).Cells(0).Value) = "" Then
                     ' e.ColumnIndex is the edited cell. The only visible column here is the name
                     ' in column 1.
-                    dr = cDataAccess.ExecuteStatement("Insert into tblCategory (Category) values ('" & dgCategory.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "')")
+                    dr = cDataAccess.ExecuteStatement("Insert into tblCategory (Category) values ('" & CType(dgCategory.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
                 Else
                     dr = cDataAccess.ExecuteStatement("Update tblCategory set Category = '" & dgCategory.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgCategory.Rows(e.RowIndex).Cells(0).Value.ToString))
                 End If
@@ -155,8 +159,12 @@ Public Class fEditLists
                     MsgBox("The record could not be updated.", vbOKOnly + vbInformation, "Caldario")
                 Else
                     ' The reload gives a newly inserted category its ID, so later edits to it run
-                    ' as updates, not new inserts.
-                    FillCategory()
+                    ' as updates, not new inserts. It runs once the grid has finished with the
+                    ' edit, as Mono's grid goes on with cells of the rows that a reload replaces.
+                    ' A row being added still counts as the new row in Mono's grid, which fails
+                    ' ending that edit itself, so it is also reloaded at once, which ends it.
+                    If dgCategory.Rows(e.RowIndex).IsNewRow Then FillCategory()
+                    BeginInvoke(New MethodInvoker(AddressOf FillCategory))
                 End If
             End If
         Catch ex As Exception
@@ -240,25 +248,28 @@ Public Class fEditLists
 
                 ' Writes only when the current row holds an edit that is not saved yet. Change events
                 ' raised for other reasons are ignored. Mono clears the dirty flag once the cell is
-                ' committed, so the bound row's own state tells there.
-                If CType(sender, DataGridView).IsCurrentRowDirty Or CType(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem, DataRowView).Row.RowState <> DataRowState.Unchanged Then
+                ' committed, so the bound row's own state, or its edit still open, tells there.
+                If CType(sender, DataGridView).IsCurrentRowDirty Or CType(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem, DataRowView).IsEdit Or CType(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem, DataRowView).Row.RowState <> DataRowState.Unchanged Then
 
-                    sSpecies = CType(sender, DataGridView).Rows(e.RowIndex).Cells(1).Value.ToString
+                    ' Mono reads every cell of a row being added as Nothing, so the values are read
+                    ' from the bound row, where the grid has put them.
+                    Dim values As DataRowView = CType(CType(sender, DataGridView).Rows(e.RowIndex).DataBoundItem, DataRowView)
+                    sSpecies = values(1).ToString
 
                     ' translate the boolean cell values into numeric 1/0 for entry into
                     ' the tblSpecies table
-                    If CType(sender, DataGridView).Rows(e.RowIndex).Cells(2).Value.ToString = "" Then
+                    If values(2).ToString = "" Then
                         bTemp2 = 0
-                    ElseIf CType(CType(sender, DataGridView).Rows(e.RowIndex).Cells(2).Value, Boolean) Then
+                    ElseIf CType(values(2), Boolean) Then
                         bTemp2 = 1
                     Else
                         bTemp2 = 0
                     End If
 
                     ' Cell 3 feeds bTemp3 and is saved as SCI.
-                    If CType(sender, DataGridView).Rows(e.RowIndex).Cells(3).Value.ToString = "" Then
+                    If values(3).ToString = "" Then
                         bTemp3 = 0
-                    ElseIf CType(CType(sender, DataGridView).Rows(e.RowIndex).Cells(3).Value, Boolean) Then
+                    ElseIf CType(values(3), Boolean) Then
                         bTemp3 = 1
                     Else
                         bTemp3 = 0
@@ -267,9 +278,9 @@ Public Class fEditLists
 
                     ' Cell 4 feeds bTemp and is saved as BandC. The variable order differs from
                     ' the column order, so match them by cell index.
-                    If CType(sender, DataGridView).Rows(e.RowIndex).Cells(4).Value.ToString = "" Then
+                    If values(4).ToString = "" Then
                         bTemp = 0
-                    ElseIf CType(CType(sender, DataGridView).Rows(e.RowIndex).Cells(4).Value, Boolean) Then
+                    ElseIf CType(values(4), Boolean) Then
                         bTemp = 1
                     Else
                         bTemp = 0
@@ -277,18 +288,18 @@ Public Class fEditLists
 
 
                     ' Skip if blank
-                    If dgSpecies.Rows(e.RowIndex).Cells(1).Value.ToString = "" Then
+                    If values(1).ToString = "" Then
                         MsgBox("Please enter a species name first.")
                         dgSpecies.CancelEdit()
                         ' Rejecting changes drops the pending new row from the bound table before
                         ' it is reloaded.
                         dsSpecies.RejectChanges()
-                        FillSpecies()
+                        BeginInvoke(New MethodInvoker(AddressOf FillSpecies))
                         Exit Sub
                     End If
                     ' Ready to update.  If the ID (the unique ID from the dgSpecies) is blank,
                     ' then do an Insert.  Otherwise, do an Update
-                    If dgSpecies.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
+                    If Convert.ToString(dgSpecies.Rows(e.RowIndex).Cells(0).Value) = "" Then
                         ' Each single quote in the name is doubled so it stays inside the SQL
                         ' string literal. For example, Dall's sheep is sent as 'Dall''s sheep'.
                         iResult = cDataAccess.ExecuteStatement("Insert into tblSpecies (Species,BTR,SCI,BandC) values ('" & sSpecies.Replace("'", "''") & "'," & bTemp2 & ", " & bTemp3 & ", " & bTemp & ")")
@@ -306,8 +317,10 @@ Public Class fEditLists
                     Else
                         ' Reloading after a save puts the new database ID into column 0 of an
                         ' inserted row. Without it the ID cell stays blank, so the next edit on
-                        ' that row would insert a second record instead of updating.
-                        FillSpecies()
+                        ' that row would insert a second record instead of updating. It runs, and a
+                        ' row being added is ended, as for categories.
+                        If dgSpecies.Rows(e.RowIndex).IsNewRow Then FillSpecies()
+                        BeginInvoke(New MethodInvoker(AddressOf FillSpecies))
                     End If
                 End If
             End If
@@ -398,8 +411,8 @@ Public Class fEditLists
 
                 cDataAccess = New clsDataAccess
 
-                If dgClassification.Rows(e.RowIndex).Cells(0).Value.ToString = "" Then
-                    dr = cDataAccess.ExecuteStatement("Insert into tblClassification (Classification) values ('" & dgClassification.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "')")
+                If Convert.ToString(dgClassification.Rows(e.RowIndex).Cells(0).Value) = "" Then
+                    dr = cDataAccess.ExecuteStatement("Insert into tblClassification (Classification) values ('" & CType(dgClassification.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
                 Else
                     dr = cDataAccess.ExecuteStatement("Update tblClassification set Classification = '" & dgClassification.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgClassification.Rows(e.RowIndex).Cells(0).Value.ToString))
                 End If
@@ -409,8 +422,10 @@ Public Class fEditLists
                     MsgBox("The record could not be updated.", vbOKOnly + vbInformation, "Caldario")
                 Else
                     ' The reload gives a newly inserted classification its ID, so later edits to
-                    ' it run as updates, not new inserts.
-                    FillClassification()
+                    ' it run as updates, not new inserts. It runs, and a row being added is ended,
+                    ' as for categories.
+                    If dgClassification.Rows(e.RowIndex).IsNewRow Then FillClassification()
+                    BeginInvoke(New MethodInvoker(AddressOf FillClassification))
                 End If
             End If
         Catch ex As Exception
@@ -458,5 +473,46 @@ Public Class fEditLists
         End Try
 
 
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono a grid whose current cell is in its new row is adding a row there, and binding
+    ''' it to a new list leaves it so: the last row of the new list then shows as the empty new row.
+    ''' Binding it again under a new BindingContext with the current cell in the new row ends that
+    ''' add first. Under .NET this binds the grid once more.
+    ''' </summary>
+    Private Sub EndRowBeingAdded(ByVal dg As DataGridView)
+        If dg.NewRowIndex >= 0 AndAlso Not dg.IsCurrentCellInEditMode Then dg.CurrentCell = dg.Rows(dg.NewRowIndex).Cells(1)
+        dg.BindingContext = New BindingContext
+    End Sub
+
+    ''' <summary>
+    ''' Mono's grid removes the selected rows on Delete without raising UserDeletingRow, after
+    ''' KeyDown whatever e.Handled says. Each selected row is taken out of the selection and put to
+    ''' the grid's own UserDeletingRow handler here, and its bound row deleted unless that cancels
+    ''' it; Handled keeps .NET's grid from asking a second time.
+    ''' </summary>
+    Private Sub dgList_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles dgSpecies.KeyDown, dgCategory.KeyDown, dgClassification.KeyDown
+        Dim dg As DataGridView = CType(sender, DataGridView)
+        If e.KeyCode <> Keys.Delete OrElse dg.IsCurrentCellInEditMode Then Exit Sub
+        e.Handled = True
+        For Each row As DataGridViewRow In dg.SelectedRows.Cast(Of DataGridViewRow).ToList()
+            row.Selected = False
+            If row.IsNewRow Then Continue For
+            Dim args As New DataGridViewRowCancelEventArgs(row)
+            If dg Is dgSpecies Then dgSpecies_UserDeletingRow(dg, args)
+            If dg Is dgCategory Then dgCategory_UserDeletingRow(dg, args)
+            If dg Is dgClassification Then dgClassification_UserDeletingRow(dg, args)
+            If Not args.Cancel Then CType(row.DataBoundItem, DataRowView).Delete()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Mono binds a grid again, with new columns, when its tab is first shown, so the ID column is
+    ''' hidden and the name column widened after each binding as the fills do.
+    ''' </summary>
+    Private Sub dgList_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgCategory.DataBindingComplete, dgClassification.DataBindingComplete
+        CType(sender, DataGridView).Columns(0).Visible = False
+        CType(sender, DataGridView).Columns(1).Width = 125
     End Sub
 End Class

@@ -106,9 +106,56 @@ Public Class DatabaseTests
                    lists.dgSpecies.CurrentCell = lists.dgSpecies.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(1).Value) = "Elk").Cells(1)
                    lists.dgSpecies.BeginEdit(True)
                    lists.dgSpecies.EditingControl.Text = "Elk Wapiti"
-                   lists.dgSpecies.EndEdit()
+                   ' Enter, as the editing box hands it to the grid: the edit ends as the grid moves down.
+                   GetType(DataGridView).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lists.dgSpecies, New Object() {Keys.Enter})
                    Dim elk As DataRow = Ui.Query("Select Species, BTR, SCI, BandC from tblSpecies where ID = 4").Rows(0)
                    Assert.Equal({"Elk Wapiti", False, True, True}, elk.ItemArray)
+                   ' The grids reload once the message loop runs.
+                   Application.DoEvents()
+                   lists.Dispose()
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EditListsAddsATypedEntryToEachListAndDeletesOnlyAConfirmedOne()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim lists As New fEditLists
+                   lists.Show()
+                   Dim tabs As New Dictionary(Of TabPage, String()) From {
+                       {lists.tbSpecies, {"Species", "Caribou", "7"}},
+                       {lists.tbCategory, {"Category", "Junior", "4"}},
+                       {lists.tbClassification, {"Classification", "Found Dead", "4"}}}
+                   For Each tab As TabPage In tabs.Keys
+                       Dim sColumn As String = tabs(tab)(0)
+                       Dim sSql As String = "Select ID, " & sColumn & " from tbl" & sColumn & " order by " & sColumn
+                       Dim dg As DataGridView = tab.Controls.OfType(Of DataGridView).Single()
+                       Dim shown As Func(Of IEnumerable(Of String)) = Function() dg.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(1).Value))
+                       lists.tbSections.SelectedTab = tab
+                       Application.DoEvents()
+                       Assert.False(dg.Columns(0).Visible)
+
+                       ' Typed into the new row, as the grid raises it on Enter; the reload follows in the message loop.
+                       dg.CurrentCell = dg.Rows(dg.NewRowIndex).Cells(1)
+                       dg.BeginEdit(True)
+                       dg.EditingControl.Text = tabs(tab)(1)
+                       dg.EndEdit()
+                       Application.DoEvents()
+                       Assert.Equal(tabs(tab)(2), Ui.Query(sSql).Rows.Cast(Of DataRow).Single(Function(r) CStr(r(1)) = tabs(tab)(1))(0).ToString)
+                       Assert.Equal(Ui.Query(sSql).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))), shown())
+                       Assert.False(dg.Columns(0).Visible)
+
+                       For Each sReply As String In New String() {"No", "Yes"}
+                           Ui.Reply = sReply
+                           dg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(1).Value) = tabs(tab)(1)).Selected = True
+                           Ui.Raise(dg, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+                           Ui.Reply = "Yes"
+                           Assert.Equal(sReply = "No", Ui.Query(sSql).Rows.Cast(Of DataRow).Any(Function(r) CStr(r(1)) = tabs(tab)(1)))
+                           Assert.Equal(Ui.Query(sSql).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(1))), shown())
+                       Next
+                   Next
+                   Assert.Equal(Enumerable.Repeat("Are you sure you want to delete the record?", 6), Ui.Shown)
                    lists.Dispose()
                    main.Dispose()
                End Sub)

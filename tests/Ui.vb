@@ -4,7 +4,7 @@ Imports System.Threading
 
 ''' <summary>
 ''' Runs test steps on one UI thread, as the program runs, and answers the modal windows that the
-''' program opens: message boxes (Yes where offered, else OK; their text is kept in Shown), input
+''' program opens: message boxes (Reply where offered, else OK; their text is kept in Shown), input
 ''' boxes (with InputText) and, through OnModal, the program's own dialogs.
 ''' </summary>
 Public Module Ui
@@ -14,6 +14,7 @@ Public Module Ui
 
     Public ReadOnly Shown As New List(Of String)
     Public InputText As String = ""
+    Public Reply As String = "Yes"
     Public OnModal As Action(Of Form)
     Private ModalFailure As Exception
     Private XdgOpenLog As String
@@ -73,7 +74,7 @@ Public Module Ui
             Dim buttons As List(Of Button) = f.Controls.OfType(Of Button).ToList()
             If f.GetType().Name = "MessageBoxForm" Then
                 Shown.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                Dim yes As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")
+                Dim yes As Button = buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply)
                 If yes Is Nothing Then yes = buttons.First(Function(b) b.Text.Replace("&", "") = "OK")
                 yes.PerformClick()
             ElseIf f.GetType() Is GetType(Form) AndAlso f.Controls.OfType(Of TextBox).Any() Then
