@@ -50,7 +50,8 @@ Public Class PhotoTests
                    Dim main As frmMain = Ui.StartProgram()
                    Racks.SaveRecord("Jane Smith", "Whitetail Deer", 0)
                    Dim sPhoto As String = cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
-                   ' First with the frame that the start saved, read back as the next start reads it, then in a frame.
+                   ' First with the frame saved as a first start saves it, read back as the next start reads it, then in a frame.
+                   Global.Caldario.My.MySettings.Default.Save()
                    Global.Caldario.My.MySettings.Default.Reload()
                    For Each sFrame As String In New String() {"None", "Frame 1"}
                        Assert.Equal(sFrame, Global.Caldario.My.MySettings.Default.TemplateFrame)

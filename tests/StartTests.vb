@@ -41,14 +41,21 @@ Public Class StartTests
     Public Sub StartSavesTheCertificateDesignDefaultsAndKeepsAChangedChoice()
         Ui.Run(Sub()
                    Dim settings As Global.Caldario.My.MySettings = Global.Caldario.My.MySettings.Default
-                   Ui.StartProgram().Dispose()
+                   ' A first start (no DBLocation yet) saves the settings.
+                   Dim firstStart As Action = Sub()
+                                                  settings.DBLocation = ""
+                                                  Dim main As New frmMain
+                                                  main.Show()
+                                                  main.Dispose()
+                                              End Sub
+                   firstStart()
                    settings.Reload()
                    Assert.Equal(Drawing.Color.White, settings.CertBGColor)
                    Assert.Equal(Drawing.Color.Black, settings.CertTxtColor)
                    Assert.Equal({"CaldarioLogo", "Yes", "1", "None"}, {settings.TemplateGraphic, settings.TemplateIncContact, settings.TemplateLayout, settings.TemplateFrame})
                    settings.TemplateLayout = "3"
                    settings.Save()
-                   Ui.StartProgram().Dispose()
+                   firstStart()
                    settings.Reload()
                    Assert.Equal("3", settings.TemplateLayout)
                    settings.TemplateLayout = "1"
