@@ -100,6 +100,7 @@ Public Class frmMain
                         Case Else
                             'just remove it
                             spltr.Panel1.Controls.Remove(foundC)
+                            foundC.Dispose()
                             ' Removing from Controls during For Each would break the enumeration.
                             ' So one control is removed per pass, and the scan starts again.
                             Exit For

@@ -211,6 +211,7 @@ Public Class CaldarioCommunication
             ' collected in sData.
             ClosePort()
             objStatus.Hide()
+            objStatus.Dispose()
             objStatus = Nothing
             If ValidateResponse() = True Then
                 RaiseEvent TestSuccessful()
@@ -219,6 +220,7 @@ Public Class CaldarioCommunication
             End If
         Else
             objStatus.Hide()
+            objStatus.Dispose()
             objStatus = Nothing
             RaiseEvent TestFailed()
         End If
@@ -274,6 +276,7 @@ Public Class CaldarioCommunication
         Else
             bDoneReading = True
             objStatus.Hide()
+            objStatus.Dispose()
             objStatus = Nothing
             RaiseEvent CommunicationFailed()
         End If

@@ -102,7 +102,8 @@ Public Class HunterInfo
                     ' query above.
                     nDBRecordID = CInt(dsData.Tables("Data").Rows(0).Item(0))
                     sName = CStr(dsData.Tables("Data").Rows(0).Item(1))
-                    sDate = CStr(dsData.Tables("Data").Rows(0).Item(2))
+                    ' A blank or invalid harvest date was saved as NULL and reads back as "".
+                    If Not IsDBNull(dsData.Tables("Data").Rows(0).Item(2)) Then sDate = CStr(dsData.Tables("Data").Rows(0).Item(2))
                     sHarvestLocation = CStr(dsData.Tables("Data").Rows(0).Item(3))
                     ' Through the property, so that the rack is scored for this species.
                     Species = CStr(dsData.Tables("Data").Rows(0).Item(4))
@@ -250,15 +251,16 @@ Public Class HunterInfo
                 sSql = sSql & ", '" & Date.Now.ToShortDateString & "'"
                 sSql = sSql & ", '" & sCategory.Replace("'", "''") & "'"
                 sSql = sSql & ", '" & sClassification.Replace("'", "''") & "'"
-                sSql = sSql & ", " & objRackData.Get_BTR
-                sSql = sSql & ", " & objRackData.Get_BTRS
+                ' Str writes each number with a decimal point in every culture, as SQL reads it.
+                sSql = sSql & ", " & Str(objRackData.Get_BTR)
+                sSql = sSql & ", " & Str(objRackData.Get_BTRS)
                 sSql = sSql & ", '" & objRackData.Get_BTRClass.Replace("'", "''") & "'"
-                sSql = sSql & ", " & objRackData.Get_SCI_Typical
-                sSql = sSql & ", " & objRackData.Get_SCI_NonTypical
-                sSql = sSql & ", " & objRackData.Get_BC_GrossTypical
-                sSql = sSql & ", " & objRackData.Get_BC_GrossNonTypical
-                sSql = sSql & ", " & objRackData.Get_BC_NetTypical
-                sSql = sSql & ", " & objRackData.Get_BC_NetNonTypical
+                sSql = sSql & ", " & Str(objRackData.Get_SCI_Typical)
+                sSql = sSql & ", " & Str(objRackData.Get_SCI_NonTypical)
+                sSql = sSql & ", " & Str(objRackData.Get_BC_GrossTypical)
+                sSql = sSql & ", " & Str(objRackData.Get_BC_GrossNonTypical)
+                sSql = sSql & ", " & Str(objRackData.Get_BC_NetTypical)
+                sSql = sSql & ", " & Str(objRackData.Get_BC_NetNonTypical)
                 sSql = sSql & ", '" & objRackData.GetPercentages(1).ToString.Replace("'", "''") & "'"
                 sSql = sSql & ", '" & objRackData.GetPercentages(2).ToString.Replace("'", "''") & "'"
                 sSql = sSql & ")"
@@ -283,15 +285,15 @@ Public Class HunterInfo
                 sSql = sSql & " , ScoreDate = '" & Date.Now.ToShortDateString & "'"
                 sSql = sSql & " , Category = '" & sCategory.Replace("'", "''") & "'"
                 sSql = sSql & ", Classification = '" & sClassification.Replace("'", "''") & "'"
-                sSql = sSql & ",BTR =  " & objRackData.Get_BTR
-                sSql = sSql & ",BTRS =  " & objRackData.Get_BTRS
+                sSql = sSql & ",BTR =  " & Str(objRackData.Get_BTR)
+                sSql = sSql & ",BTRS =  " & Str(objRackData.Get_BTRS)
                 sSql = sSql & ",BTRClass = '" & objRackData.Get_BTRClass.Replace("'", "''") & "'"
-                sSql = sSql & ",SCI_Typical =  " & objRackData.Get_SCI_Typical
-                sSql = sSql & ",SCI_Nontypical = " & objRackData.Get_SCI_NonTypical
-                sSql = sSql & ",BC_GrossTypical =  " & objRackData.Get_BC_GrossTypical
-                sSql = sSql & ",BC_GrossNonTypical = " & objRackData.Get_BC_GrossNonTypical
-                sSql = sSql & ",BC_NetTypical = " & objRackData.Get_BC_NetTypical
-                sSql = sSql & ",BC_NetNonTypical = " & objRackData.Get_BC_NetNonTypical
+                sSql = sSql & ",SCI_Typical =  " & Str(objRackData.Get_SCI_Typical)
+                sSql = sSql & ",SCI_Nontypical = " & Str(objRackData.Get_SCI_NonTypical)
+                sSql = sSql & ",BC_GrossTypical =  " & Str(objRackData.Get_BC_GrossTypical)
+                sSql = sSql & ",BC_GrossNonTypical = " & Str(objRackData.Get_BC_GrossNonTypical)
+                sSql = sSql & ",BC_NetTypical = " & Str(objRackData.Get_BC_NetTypical)
+                sSql = sSql & ",BC_NetNonTypical = " & Str(objRackData.Get_BC_NetNonTypical)
                 sSql = sSql & ",Percentage1 = '" & objRackData.GetPercentages(1).ToString.Replace("'", "''") & "'"
                 sSql = sSql & ",Percentage2 = '" & objRackData.GetPercentages(2).ToString.Replace("'", "''") & "'"
                 sSql = sSql & " WHERE ID = " & nDBRecordID
@@ -319,6 +321,9 @@ Public Class HunterInfo
                     dsData.Dispose()
                     dsData = Nothing
                 End If
+            Else
+                ' Nothing was written, so no photo or rack rows are written for the ID either.
+                nDBRecordID = -1
             End If
             If nDBRecordID = -1 Then
                 MsgBox("Unable to save the data. Please try again later.", MsgBoxStyle.Information, Title:="Caldario")
@@ -340,21 +345,21 @@ Public Class HunterInfo
                 ' Every save writes a fixed layout whether or not values were entered: 1 spread, 2
                 ' beams, 4 circumferences per side and 50 typical plus 50 non-typical tines per
                 ' side. That is 3 + 8 + 100 + 100 = 211 rows.
-                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Spread & ",0," & objRackData.GetItem(RackItemType.Spread, 0, RackSide.NONE, False) & ",0)")
-                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Beam & "," & RackSide.Left & "," & objRackData.GetItem(RackItemType.Beam, 0, RackSide.Left, False) & ",0)")
-                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Beam & "," & RackSide.Right & "," & objRackData.GetItem(RackItemType.Beam, 0, RackSide.Right, False) & ",0)")
+                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Spread & ",0," & Str(objRackData.GetItem(RackItemType.Spread, 0, RackSide.NONE, False)) & ",0)")
+                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Beam & "," & RackSide.Left & "," & Str(objRackData.GetItem(RackItemType.Beam, 0, RackSide.Left, False)) & ",0)")
+                cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Beam & "," & RackSide.Right & "," & Str(objRackData.GetItem(RackItemType.Beam, 0, RackSide.Right, False)) & ",0)")
                 ' Circumference and tine indexes start at 1. Spread and beams use index 0.
                 For i = 1 To 4
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Circumference & "," & RackSide.Right & "," & objRackData.GetItem(RackItemType.Circumference, i, RackSide.Right, False) & "," & i & ")")
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Circumference & "," & RackSide.Left & "," & objRackData.GetItem(RackItemType.Circumference, i, RackSide.Left, False) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Circumference & "," & RackSide.Right & "," & Str(objRackData.GetItem(RackItemType.Circumference, i, RackSide.Right, False)) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.Circumference & "," & RackSide.Left & "," & Str(objRackData.GetItem(RackItemType.Circumference, i, RackSide.Left, False)) & "," & i & ")")
                 Next
                 For i = 1 To 50
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.TypicalTine & "," & RackSide.Right & "," & objRackData.GetItem(RackItemType.TypicalTine, i, RackSide.Right, False) & "," & i & ")")
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.TypicalTine & "," & RackSide.Left & "," & objRackData.GetItem(RackItemType.TypicalTine, i, RackSide.Left, False) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.TypicalTine & "," & RackSide.Right & "," & Str(objRackData.GetItem(RackItemType.TypicalTine, i, RackSide.Right, False)) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.TypicalTine & "," & RackSide.Left & "," & Str(objRackData.GetItem(RackItemType.TypicalTine, i, RackSide.Left, False)) & "," & i & ")")
                 Next
                 For i = 1 To 50
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.NonTypicalTine & "," & RackSide.Right & "," & objRackData.GetItem(RackItemType.NonTypicalTine, i, RackSide.Right, False) & "," & i & ")")
-                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.NonTypicalTine & "," & RackSide.Left & "," & objRackData.GetItem(RackItemType.NonTypicalTine, i, RackSide.Left, False) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.NonTypicalTine & "," & RackSide.Right & "," & Str(objRackData.GetItem(RackItemType.NonTypicalTine, i, RackSide.Right, False)) & "," & i & ")")
+                    cDataAccess.ExecuteStatement("Insert into tblRackData (HunterInfoID,RackItem,RackSide,RackValue,RackIndex) values (" & nDBRecordID & "," & RackItemType.NonTypicalTine & "," & RackSide.Left & "," & Str(objRackData.GetItem(RackItemType.NonTypicalTine, i, RackSide.Left, False)) & "," & i & ")")
                 Next
             End If
 

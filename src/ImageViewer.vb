@@ -46,6 +46,11 @@ Public Class ImageViewer
         Me.Invalidate()
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso Not m_Image Is Nothing Then m_Image.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
         If Not m_Image Is Nothing Then

@@ -54,8 +54,8 @@ Public Module ModCaldario
 
     ''' <summary>
     ''' Opens each attached CP210x device by index, reads its VID, PID and serial number, and looks
-    ''' its port up in the registry. The result comes from the last device enumerated. With no
-    ''' devices it is "".
+    ''' its port up in the registry. The result comes from the last device that opened and was
+    ''' read. With no such device it is "".
     ''' </summary>
     Public Function GetDevicePort() As String
         '-----------------------------------------------
@@ -91,18 +91,16 @@ Public Module ModCaldario
                         ' The serial bytes are written from snString(0) on, and snLength receives
                         ' how many are valid.
                         retCode = CP210x_GetDeviceSerialNumber(uHandle, snString(0), snLength, True)
+                        ' The port is looked up only with the IDs and serial read from this
+                        ' device.
                         If retCode = CP210x_SUCCESS Then
-                            CP210x_Close(uHandle)
+                            sPortNum = GetPortNumXP2000Vista(vid, pid, snString, snLength)
                         End If
-                        CP210x_Close(uHandle)
                     End If
-                    CP210x_Close(uHandle)
                 End If
+                ' Each opened handle is closed once.
                 CP210x_Close(uHandle)
             End If
-
-            sPortNum = GetPortNumXP2000Vista(vid, pid, snString, snLength)
-            CP210x_Close(uHandle)
 
         Next
 

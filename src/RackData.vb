@@ -406,10 +406,10 @@ Public Class RackData
                 ' nPercent.
                 nBTRO = "PERFECT (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
-            ElseIf nPercent >= 1.1 And nPercent <= 5.5 Then
+            ElseIf nPercent >= 1 And nPercent <= 5.5 Then
                 nBTRO = "TYPICAL (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
-            ElseIf nPercent >= 5.6 And nPercent <= 10 Then
+            ElseIf nPercent > 5.5 And nPercent <= 10 Then
                 nBTRO = "SEMI-IRREGULAR (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
             ElseIf nPercent > 10 Then
@@ -533,7 +533,8 @@ Public Class RackData
 
         Dim nInsideSpread As Double = m_Spread
 
-        'Get Longest Antler Measurements
+        'Get Longest Antler Measurements, from this scoring's beams only
+        nLongAntler = 0
         If nLongAntler < GetItem(RackItemType.Beam, 0, RackSide.Left, False) And GetItem(RackItemType.Beam, 0, RackSide.Left, False) <> 0 Then
             nLongAntler = GetItem(RackItemType.Beam, 0, RackSide.Left, False)
         End If

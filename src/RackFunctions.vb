@@ -108,9 +108,10 @@ Public Class RackFunctions
             ' count as the space they take on the certificate. For example, a 400-character story
             ' with 2 line breaks costs 400 + 100 = 500, which is over 450, so it is cut to its
             ' first 350 characters plus "...". The cut length is always shorter than the story
-            ' whenever this branch runs.
+            ' whenever this branch runs; nine or more line breaks leave no room, so only "..."
+            ' remains.
             If cHI.Story.Length + dNTCount * 50 > 450 Then
-                dr.Item("HunterStory") = cHI.Story.Substring(0, 450 - (dNTCount * 50)) + "..."
+                dr.Item("HunterStory") = cHI.Story.Substring(0, Math.Max(0, 450 - (dNTCount * 50))) + "..."
             Else
                 dr.Item("HunterStory") = cHI.Story
             End If
@@ -342,10 +343,10 @@ Public Class RackFunctions
         Try
             Dim dValue As Double
             Dim iOddFraction As Integer
-            ' A four-character value is read as three digits of whole inches plus one digit of
-            ' eighths. For example, "1235" is 123 + 5/8 = 123.625. Any other length is parsed as
-            ' an ordinary number.
-            If sValue.Length = 4 Then
+            ' A four-digit value is read as three digits of whole inches plus one digit of
+            ' eighths. For example, "1235" is 123 + 5/8 = 123.625. Any other value, such as
+            ' "12.5", is parsed as an ordinary number.
+            If sValue Like "####" Then
                 iOddFraction = CInt(sValue.Substring(3, 1))
                 dValue = CInt(sValue.Substring(0, 3)) + (iOddFraction / 8)
                 Return dValue

@@ -80,6 +80,7 @@ Public Class RackImager
 
             'cleanup of object references
             iDr2DBckgrd.Dispose()
+            iBrushBckgrd.Dispose()
             ' The caller's image is disposed here, so the caller must not use it after this call.
             iCase.Dispose()
 
@@ -188,6 +189,7 @@ Public Class RackImager
 
                 'cleanup of object references
                 iDr.Dispose()
+                iLogo.Dispose()
 
                 'success
                 AddLogoToImage = True

@@ -88,6 +88,7 @@ Public Class fCertPrint
     ''' </summary>
     Private Sub SetScoreCheckBoxes()
 
+        Dim sDB As String = gsCurrentDB
         Try
             Dim bAdded As Boolean = False
 
@@ -118,11 +119,11 @@ Public Class fCertPrint
 
             Dim odsScores As DataSet
             Dim clsData As clsDataAccess
-            Dim sDB As String = gsCurrentDB
 
             ' The tblCertScores lookup is run with gsCurrentDB pointed at Caldario.mdb. The
-            ' previous value is restored once the dataset is read, so the tblSpecies query further
-            ' down runs against the original database.
+            ' previous value is restored once the dataset is read, or when the lookup fails, so
+            ' the tblSpecies query further down and later queries run against the original
+            ' database.
             gsCurrentDB = "Caldario.mdb"
             ' Every score defaults to checked. These values stand whenever the species has no
             ' saved row.
@@ -156,6 +157,7 @@ Public Class fCertPrint
 
             odsScores.Dispose()
             odsScores = Nothing
+            clsData.Dispose()
 
             gsCurrentDB = sDB
 
@@ -270,6 +272,7 @@ Public Class fCertPrint
                 Me.chkSCINonTypical.Enabled = False
             End If
         Catch ex As Exception
+            gsCurrentDB = sDB
             Call handleError(ex)
         End Try
 
@@ -357,7 +360,8 @@ Public Class fCertPrint
 
     Private Sub btnBGColor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBGColor.Click
         Try
-            Me.cDialog.ShowDialog()
+            ' Cancel keeps the saved colour.
+            If Me.cDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Me.lblBGColor.BackColor = cDialog.Color
 
             My.MySettings.Default.CertBGColor = cDialog.Color
@@ -373,7 +377,8 @@ Public Class fCertPrint
 
     Private Sub btnTxtcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTxtcolor.Click
         Try
-            Me.cDialog.ShowDialog()
+            ' Cancel keeps the saved colour.
+            If Me.cDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
             Me.lblTXTColor.BackColor = cDialog.Color
 
             My.MySettings.Default.CertTxtColor = cDialog.Color

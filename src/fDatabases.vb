@@ -93,7 +93,7 @@ Public Class fDatabases
 
             Me.sDB = sDB & ".mdb"
 
-            lblCurrent.Text = "Current Database: " & gsCurrentDB.Replace(".mdb", "")
+            lblCurrent.Text = "Current Database: " & Me.sDB.Replace(".mdb", "")
 
             Me.Close()
         Catch ex As Exception

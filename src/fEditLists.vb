@@ -67,6 +67,7 @@ Public Class fEditLists
             bFilling = False
 
         Catch ex As Exception
+            bFilling = False
             handleError(ex)
         End Try
     End Sub
@@ -92,6 +93,7 @@ Public Class fEditLists
             bFilling = False
 
         Catch ex As Exception
+            bFilling = False
             handleError(ex)
         End Try
     End Sub
@@ -117,6 +119,7 @@ Public Class fEditLists
             bFilling = False
 
         Catch ex As Exception
+            bFilling = False
             handleError(ex)
         End Try
 
@@ -205,6 +208,7 @@ Public Class fEditLists
             If MsgBox("Are you sure you want to delete the record?", vbYesNo, "Caldario") = vbYes Then
                 cDataAccess = New clsDataAccess
                 dr = cDataAccess.ExecuteStatement("Delete from tblCategory where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                cDataAccess.Dispose()
                 If dr = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True
@@ -240,7 +244,6 @@ Public Class fEditLists
 
             If Not bFilling Then
 
-                cDataAccess = New clsDataAccess
                 ' Go no further if error in entry process
                 If CType(sender, DataGridView).CurrentRow Is Nothing Then
                     Exit Sub
@@ -299,6 +302,7 @@ Public Class fEditLists
                     End If
                     ' Ready to update.  If the ID (the unique ID from the dgSpecies) is blank,
                     ' then do an Insert.  Otherwise, do an Update
+                    cDataAccess = New clsDataAccess
                     If Convert.ToString(dgSpecies.Rows(e.RowIndex).Cells(0).Value) = "" Then
                         ' Each single quote in the name is doubled so it stays inside the SQL
                         ' string literal. For example, Dall's sheep is sent as 'Dall''s sheep'.
@@ -384,6 +388,7 @@ Public Class fEditLists
                 ' The grid row is removed only after its tblSpecies record is deleted. If no
                 ' record was removed, the row is kept.
                 dr = cDataAccess.ExecuteStatement("Delete from tblSpecies where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                cDataAccess.Dispose()
                 If dr = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True
@@ -461,6 +466,7 @@ Public Class fEditLists
                 ' The grid row is removed only when a tblClassification record was actually
                 ' deleted.
                 dr = cDataAccess.ExecuteStatement("Delete from tblClassification where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                cDataAccess.Dispose()
                 If dr = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True

@@ -70,8 +70,8 @@ Public Class fHunterInfo
             dHarvestDate.Text = cHunterInfo.HDate
 
 
-            ' -1 means no photo is selected. It must be set before FillPictures, because LoadImage
-            ' overwrites it with the index of a photo marked as selected.
+            ' -1 means no photo is selected. LoadImage overwrites it with the index of a photo
+            ' marked as selected.
             nCurrentSelected = -1
 
 
@@ -83,7 +83,13 @@ Public Class fHunterInfo
     End Sub
     Private Sub FillPictures()
         Try
+            ' The thumbnails are released with their pictures, and the selection, kept by
+            ' position, starts again from the rebuilt panel.
+            For Each oldImage As Control In flpImages.Controls.Cast(Of Control).ToList()
+                oldImage.Dispose()
+            Next
             flpImages.Controls.Clear()
+            nCurrentSelected = -1
             Dim col As Collection = cHunterInfo.GetPictures
             Dim pic As HPicture
 

@@ -211,8 +211,9 @@ Public Class fScoreList
                 If dDate1.Text <> "__/__/____" Then
                     If IsDate(dDate1.Text) Then
                         If sWhere <> "" Then sWhere &= " and "
-                        ' The query dialect delimits date literals with #.
-                        sWhere &= " ScoreDate = #" & CDate(dDate1.Text) & "#"
+                        ' The query dialect delimits date literals with #, and reads them as
+                        ' month/day/year whatever the culture.
+                        sWhere &= " ScoreDate = #" & CDate(dDate1.Text).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#"
 
                         If sRptCriteria <> "" Then sRptCriteria &= " and "
                         sRptCriteria &= " Score Date equal to " & dDate1.Text
@@ -231,7 +232,7 @@ Public Class fScoreList
                                 Exit Sub
                             End If
                             If sWhere <> "" Then sWhere &= " and "
-                            sWhere &= " ScoreDate between #" & CDate(dDate1.Text) & "# and #" & CDate(dDate2.Text) & "#"
+                            sWhere &= " ScoreDate between #" & CDate(dDate1.Text).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# and #" & CDate(dDate2.Text).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "#"
 
                             If sRptCriteria <> "" Then sRptCriteria &= " and "
                             sRptCriteria &= " Score Date between " & dDate1.Text & " and " & dDate2.Text
@@ -421,7 +422,7 @@ Public Class fScoreList
                 End If
 
                 Dim sSelectPart As String = "Select "
-                If txtTop.Text <> "" Then
+                If txtTop.Text.Trim <> "" Then
                     sSelectPart &= " Top " & txtTop.Text & " "
                 End If
 

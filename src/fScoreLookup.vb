@@ -26,7 +26,7 @@ Public Class fScoreLookup
                     If WhereStatement <> "" Then
                         WhereStatement = WhereStatement & " and "
                     End If
-                    WhereStatement = WhereStatement & " HarvestDate = #" & CDate(dDate.Text) & "# "
+                    WhereStatement = WhereStatement & " HarvestDate = #" & CDate(dDate.Text).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & "# "
                 End If
             End If
 

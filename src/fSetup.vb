@@ -64,10 +64,12 @@ Public Class fSetup
                 bReturned = False
                 objRackComm.TestCaldariocommV2(sPort)
                 ' Each test must end in one of the four events below, because this loop waits with
-                ' no time limit.
+                ' no time limit. Cancel or Continue during the test releases objRackComm, and its
+                ' events with it, which ends the scan.
                 Do
                     Application.DoEvents()
-                Loop Until bReturned = True
+                Loop Until bReturned = True Or objRackComm Is Nothing
+                If objRackComm Is Nothing Then Exit Sub
                 ' Leaving here keeps sPort on the port that answered, which is saved below.
                 If bFound = True Then Exit For
             Next

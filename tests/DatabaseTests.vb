@@ -65,6 +65,32 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub RecordSavedInACommaCultureWithoutAHarvestDateReopensScoredForItsSpecies()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                   Try
+                       Racks.SaveRecord("Hans Muller", "Moose", 0)
+                       cHunterInfo.HDate = ""
+                       cHunterInfo.SaveInformation()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+                   Assert.Equal(136.5, CDbl(Ui.Query("Select BTRS from tblHunterInfo").Rows(0)(0)))
+                   Assert.Equal(18.5, CDbl(Ui.Query("Select RackValue from tblRackData where RackItem = 5").Rows(0)(0)))
+
+                   cHunterInfo = New HunterInfo
+                   Assert.True(cHunterInfo.RetrieveHunterRecord(CInt(Ui.Query("Select ID from tblHunterInfo").Rows(0)(0))))
+                   Assert.Equal("", cHunterInfo.HDate)
+                   ' A moose adds its 3 typical and 1 non-typical points to B & C.
+                   Assert.Equal(137.5, cHunterInfo.objRackData.Get_BC_GrossTypical())
+                   Assert.Empty(Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub NewDatabaseStartsEmptyAndExitRemembersTheOneSwitchedTo()
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.StartProgram()

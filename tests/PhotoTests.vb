@@ -45,6 +45,27 @@ Public Class PhotoTests
     End Sub
 
     <Fact>
+    Public Sub AfterTheCertificatePhotoIsDeletedAnotherPhotoCanBeChosen()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Racks.SaveRecord("Jane Smith", "Mule Deer", 0)
+                   Dim sFirst As String = cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Green))
+                   cHunterInfo.SetSelectedPhoto(cHunterInfo.AddPhoto(Ui.WritePhoto(Drawing.Color.Blue)))
+                   Ui.OnModal = Sub(f As Form)
+                                    Dim entry As fHunterInfo = CType(f, fHunterInfo)
+                                    Ui.Raise(entry.flpImages.Controls(1), "OnMouseEnter", EventArgs.Empty)
+                                    entry.DeleteImageToolStripMenuItem.PerformClick()
+                                    Ui.Raise(entry.flpImages.Controls(0), "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                                    Assert.Equal(sFirst, cHunterInfo.GetCertPhoto)
+                                    entry.btnContinue.PerformClick()
+                                End Sub
+                   Ui.Raise(main.Label11, "OnClick", EventArgs.Empty)
+                   Assert.Equal({"Are you sure you want to delete the image?"}, Ui.Shown)
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CertificatePhotoIsBuiltFromTheAddedPhotoWithTheStartsFrameAndInAFrame()
         Ui.Run(Sub()
                    Dim main As frmMain = Ui.StartProgram()

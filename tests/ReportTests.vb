@@ -23,7 +23,56 @@ Public Class ReportTests
                    Assert.Contains("rptCriteria:  Score Date between", sText)
                    Assert.Equal({Global.Caldario.My.MySettings.Default.DBLocation & "/ScoreList.pdf"}, Ui.Recorded(sLog, 1))
                    Assert.Empty(Ui.Shown)
+
+                   ' A day-first culture types the score date day first.
+                   Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+                   Try
+                       list.cboDateCompare.Text = "Equal To"
+                       list.dDate1.Text = Today.ToString("dd/MM/yyyy")
+                       list.btnPDF.PerformClick()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = culture
+                   End Try
+                   Assert.Contains("rptCriteria:  Score Date equal to", Racks.PdfText(Global.Caldario.My.MySettings.Default.DBLocation & "\ScoreList.pdf"))
+                   Assert.Empty(Ui.Shown)
                    list.Close()
+                   main.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CertificateChoicesAreKeptInTheMainDatabaseWhileAnotherIsOpen()
+        Ui.Run(Sub()
+                   Dim main As frmMain = Ui.StartProgram()
+                   Dim sDBLocation As String = Global.Caldario.My.MySettings.Default.DBLocation
+                   IO.File.Copy(sDBLocation & "\caldario.mdb", sDBLocation & "\Spring.mdb")
+                   gsCurrentDB = "Spring.mdb"
+                   Racks.SaveRecord("Jane Smith", "Whitetail Deer", 0)
+                   Global.Caldario.My.MySettings.Default.CertBGColor = Drawing.Color.White
+                   ' The colour dialog is cancelled.
+                   Ui.OnModal = Sub(f As Form) CType(f.CancelButton, Button).PerformClick()
+                   Dim cert As New fCertPrint
+                   cert.Show()
+                   Ui.Raise(cert.btnBGColor, "OnClick", EventArgs.Empty)
+                   Ui.Raise(cert.chkSCITypical, "OnClick", EventArgs.Empty)
+                   cert.Close()
+                   Assert.Equal(Drawing.Color.White, Global.Caldario.My.MySettings.Default.CertBGColor)
+                   Assert.Equal("Spring.mdb", gsCurrentDB)
+                   gsCurrentDB = "Caldario.mdb"
+                   Assert.Equal(False, Ui.Query("Select SCITypical from tblCertScores where Species = 'Whitetail Deer'").Rows(0)(0))
+
+                   ' A saved choice left empty fails the lookup, and the open database stays current.
+                   Dim da As New clsDataAccess
+                   da.ExecuteStatement("Update tblCertScores set BTR = NULL")
+                   da.Dispose()
+                   gsCurrentDB = "Spring.mdb"
+                   cert = New fCertPrint
+                   cert.Show()
+                   cert.Close()
+                   Assert.Equal("Spring.mdb", gsCurrentDB)
+                   Assert.Single(Ui.Shown)
+                   gsCurrentDB = "Caldario.mdb"
                    main.Dispose()
                End Sub)
     End Sub

@@ -37,5 +37,41 @@ Public Class ScoringTests
             Assert.Equal(expected(i - 1)(0), dt.Rows(0)("Score" & i & "Hdr"))
             Assert.Equal(expected(i - 1)(1), dt.Rows(0)("Score" & i & "Value"))
         Next
+
+        ' A story of ten lines leaves no room on the certificate; the scores are still written.
+        hunter.Story = String.Join(vbCrLf, Enumerable.Repeat("A line.", 11))
+        Ui.Run(Sub()
+                   Ui.Shown.Clear()
+                   dt = RackFunctions.CreateMainDataSet(hunter, True, True, True, True, True, True, True)
+                   Assert.Empty(Ui.Shown)
+               End Sub)
+        Assert.Equal("...", dt.Rows(0)("HunterStory"))
+        Assert.Equal("133 4/8", dt.Rows(0)("Score9Value"))
+    End Sub
+
+    <Fact>
+    Public Sub RescoringAndClassesFollowTheMeasurementsAsRead()
+        ' Beams corrected to 17 and 16 cap the 18 4/8 spread at 17: 50 + 39 + 31 - 3 - 3.
+        Dim rack As RackData = Racks.Whitetail()
+        rack.AddItem(RackItemType.Beam, 0, RackSide.Right, 17)
+        rack.AddItem(RackItemType.Beam, 0, RackSide.Left, 16)
+        rack.CalculateScore()
+        Assert.Equal(17.0, rack.GetItem(RackItemType.LongestBeam))
+        Assert.Equal(114.0, rack.Get_BC_NetTypical())
+
+        ' Non-typicals of 1.05 and 5.55 in. on a BTR of 100 fall on the bands' edges.
+        For Each pair As String() In {New String() {"1.05", "TYPICAL ("}, New String() {"5.55", "SEMI-IRREGULAR ("}}
+            Dim dNonTypical As Double = Double.Parse(pair(0), Globalization.CultureInfo.InvariantCulture)
+            rack = New RackData
+            rack.AddItem(RackItemType.Beam, 0, RackSide.Left, 50)
+            rack.AddItem(RackItemType.Beam, 0, RackSide.Right, 50 - dNonTypical)
+            rack.AddItem(RackItemType.NonTypicalTine, 1, RackSide.Left, dNonTypical)
+            rack.CalculateScore()
+            Assert.StartsWith(pair(1), rack.Get_BTRClass)
+        Next
+
+        ' The device's four digits are inches and eighths; a value with a point is plain inches.
+        Assert.Equal(123.625, RackFunctions.StringToDouble("1235"))
+        Assert.Equal(12.5, RackFunctions.StringToDouble("12.5"))
     End Sub
 End Class

@@ -23,6 +23,17 @@ Public Class SetupTests
                        Ui.Raise(main.btnSetup, "OnClick", EventArgs.Empty)
                        Assert.Equal(sPort, Global.Caldario.My.MySettings.Default.CommPort)
                        Assert.Equal({"The Caldario was found on " & sPort & ". The setting has been saved."}, Ui.Shown)
+
+                       ' Cancel while Auto Scan tests a port ends the scan and saves nothing.
+                       Ui.OnModal = Sub(f As Form)
+                                        f.BeginInvoke(New MethodInvoker(Sub() CType(f, fSetup).btnCancel.PerformClick()))
+                                        CType(f, fSetup).btnAutoScan.PerformClick()
+                                    End Sub
+                       Global.Caldario.My.MySettings.Default.CommPort = ""
+                       Ui.Shown.Clear()
+                       Ui.Raise(main.btnSetup, "OnClick", EventArgs.Empty)
+                       Assert.Equal("", Global.Caldario.My.MySettings.Default.CommPort)
+                       Assert.Empty(Ui.Shown)
                        main.Dispose()
                    End Sub)
         Finally
