@@ -24,17 +24,20 @@ Public Class ReportTests
                    Assert.Equal({Global.Caldario.My.MySettings.Default.DBLocation & "/ScoreList.pdf"}, Ui.Recorded(sLog, 1))
                    Assert.Empty(Ui.Shown)
 
-                   ' A day-first culture types the score date day first.
+                   ' A day-first culture types the score date day first; ranked by the gross non-typical score.
                    Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
                    Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
                    Try
+                       list.cboScoreOrder.Text = "B & C GR Non Typical"
                        list.cboDateCompare.Text = "Equal To"
                        list.dDate1.Text = Today.ToString("dd/MM/yyyy")
                        list.btnPDF.PerformClick()
                    Finally
                        Threading.Thread.CurrentThread.CurrentCulture = culture
                    End Try
-                   Assert.Contains("rptCriteria:  Score Date equal to", Racks.PdfText(Global.Caldario.My.MySettings.Default.DBLocation & "\ScoreList.pdf"))
+                   sText = Racks.PdfText(Global.Caldario.My.MySettings.Default.DBLocation & "\ScoreList.pdf")
+                   Assert.Contains("rptCriteria:  Score Date equal to", sText)
+                   Assert.Contains("Beth | 143.5 |", sText)
                    Assert.Empty(Ui.Shown)
                    list.Close()
                    main.Dispose()
