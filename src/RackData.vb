@@ -127,7 +127,7 @@ Public Class RackData
 
         End Get
     End Property
-    Public ReadOnly Property get_BC_GrossTypical(Optional ByVal bReturnString As Boolean = False)
+    Public ReadOnly Property Get_BC_GrossTypical(Optional ByVal bReturnString As Boolean = False)
         Get
             If bReturnString Then
                 Return RackFunctions.ConvertDoubleToString(C_BC_GrossTypical)
@@ -837,21 +837,21 @@ Public Class RackData
 
     End Function
 
-    Private Function GetTypicalTines(ByVal nindex As Int32, ByVal sside As RackSide) As Double
+    Private Function GetTypicalTines(ByVal nIndex As Int32, ByVal sSide As RackSide) As Double
 
         Dim Antler As RackTines
-        Dim namount As Double = 0
+        Dim nAmount As Double = 0
 
         For Each Antler In TypicalTines
-            If Antler.Index = nindex Then
-                If sside = RackSide.Left Then namount = Antler.LeftTine
-                If sside = RackSide.Right Then namount = Antler.RightTine
+            If Antler.Index = nIndex Then
+                If sSide = RackSide.Left Then nAmount = Antler.LeftTine
+                If sSide = RackSide.Right Then nAmount = Antler.RightTine
 
                 Exit For
             End If
         Next
 
-        Return namount
+        Return nAmount
 
     End Function
 
@@ -879,12 +879,12 @@ Public Class RackData
     ''' </summary>
     Private Function GetBeam(ByVal sSide As RackSide) As Double
 
-        Dim sAntler As RackTines
+        Dim Antler As RackTines
         Dim nAmount As Double = 0
 
-        For Each sAntler In Beams
-            If sSide = RackSide.Left Then nAmount = sAntler.LeftTine
-            If sSide = RackSide.Right Then nAmount = sAntler.RightTine
+        For Each Antler In Beams
+            If sSide = RackSide.Left Then nAmount = Antler.LeftTine
+            If sSide = RackSide.Right Then nAmount = Antler.RightTine
         Next
 
         GetBeam = nAmount

@@ -1065,7 +1065,7 @@ Public Class fCertPrint
             param(1) = New ReportParameter("FontSize", My.MySettings.Default.CertFont.Size)
 
 
-            Dim rackSmall As RackImager = New rackImager
+            Dim rackSmall As RackImager = New RackImager
             Dim sBackgroundPic As String
             Dim sBG As Drawing.Image
 
@@ -1246,7 +1246,7 @@ Public Class fCertPrint
                 Dim xReader As TextReader
                 xReader = New StringReader(xDoc.OuterXml)
 
-                Frmreport.RV.LocalReport.LoadReportDefinition(xReader)
+                frmReport.RV.LocalReport.LoadReportDefinition(xReader)
 
 
                 frmReport.RV.LocalReport.SetParameters(param)
