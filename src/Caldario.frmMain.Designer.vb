@@ -73,7 +73,7 @@ Partial Class frmMain
         Me.Label8 = New System.Windows.Forms.Label
         Me.Label9 = New System.Windows.Forms.Label
         Me.lblPercentageValues2 = New System.Windows.Forms.Label
-        Me.Label11 = New System.Windows.Forms.Label
+        Me.lblMoreInfo = New System.Windows.Forms.Label
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label19 = New System.Windows.Forms.Label
         Me.Label20 = New System.Windows.Forms.Label
@@ -699,19 +699,19 @@ Partial Class frmMain
         Me.lblPercentageValues2.TabIndex = 31
         Me.lblPercentageValues2.Text = "0"
         '
-        'Label11
+        'lblMoreInfo
         '
-        Me.Label11.AutoSize = True
-        Me.Label11.BackColor = System.Drawing.Color.Transparent
-        Me.Label11.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Label11.Font = New System.Drawing.Font("Verdana", 8.25!, CType(((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic) _
+        Me.lblMoreInfo.AutoSize = True
+        Me.lblMoreInfo.BackColor = System.Drawing.Color.Transparent
+        Me.lblMoreInfo.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblMoreInfo.Font = New System.Drawing.Font("Verdana", 8.25!, CType(((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic) _
                         Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Label11.Location = New System.Drawing.Point(960, 116)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(51, 13)
-        Me.Label11.TabIndex = 32
-        Me.Label11.Text = "More..." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
+        Me.lblMoreInfo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblMoreInfo.Location = New System.Drawing.Point(960, 116)
+        Me.lblMoreInfo.Name = "lblMoreInfo"
+        Me.lblMoreInfo.Size = New System.Drawing.Size(51, 13)
+        Me.lblMoreInfo.TabIndex = 32
+        Me.lblMoreInfo.Text = "More..." & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10)
         '
         'Panel1
         '
@@ -918,7 +918,7 @@ Partial Class frmMain
         Me.Controls.Add(Me.lblSpecies)
         Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.lblMoreInfo)
         Me.Controls.Add(Me.lblPercentageValues2)
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.Label8)
@@ -1014,7 +1014,7 @@ Partial Class frmMain
     Friend WithEvents lblLSpread As System.Windows.Forms.Label
     Friend WithEvents lblPercentageValues2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblMoreInfo As System.Windows.Forms.Label
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents lblSpecies As System.Windows.Forms.Label
     Friend WithEvents Label12 As System.Windows.Forms.Label

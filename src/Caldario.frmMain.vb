@@ -305,7 +305,7 @@ Public Class frmMain
     ''' Finds the device port, retries once after prompting the user, and falls back to the setup
     ''' dialog before reading.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadScore.Click
+    Private Sub btnReadScore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadScore.Click
         Try
             Dim sDevice As String
 
@@ -578,11 +578,11 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub SplitContainer1_Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spltr.Panel1.Paint
+    Private Sub spltr_Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles spltr.Panel1.Paint
 
     End Sub
 
-    Private Sub lblBCGRNonTypicalValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblScore8Value.Click
+    Private Sub lblScore8Value_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblScore8Value.Click
 
     End Sub
 
@@ -600,7 +600,7 @@ Public Class frmMain
         End Try
     End Sub
 
-    Private Sub Label11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
+    Private Sub lblMoreInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblMoreInfo.Click
         Try
             ' Without loaded data the click does nothing, so an empty record never opens the entry
             ' screen.
@@ -732,7 +732,7 @@ Public Class frmMain
         System.Diagnostics.Process.Start(e.Link.LinkData.ToString())
     End Sub
 
-    Private Sub lblBTRValue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblScore1Value.Click
+    Private Sub lblScore1Value_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblScore1Value.Click
 
     End Sub
 

@@ -78,7 +78,7 @@ Partial Class fCertPrint
         Me.btnPrint = New System.Windows.Forms.Button
         Me.btnPDF = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnEmail = New System.Windows.Forms.Button
         Me.ofdLogo = New System.Windows.Forms.OpenFileDialog
         Me.tbCertlayout.SuspendLayout()
         Me.TabPage1.SuspendLayout()
@@ -683,17 +683,17 @@ Partial Class fCertPrint
         Me.btnClose.Text = "Close"
         Me.btnClose.UseVisualStyleBackColor = False
         '
-        'Button1
+        'btnEmail
         '
-        Me.Button1.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(187, Byte), Integer))
-        Me.Button1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
-        Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.Button1.Location = New System.Drawing.Point(692, 367)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(110, 27)
-        Me.Button1.TabIndex = 12
-        Me.Button1.Text = "Send as Email"
-        Me.Button1.UseVisualStyleBackColor = False
+        Me.btnEmail.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(231, Byte), Integer), CType(CType(187, Byte), Integer))
+        Me.btnEmail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.btnEmail.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnEmail.Location = New System.Drawing.Point(692, 367)
+        Me.btnEmail.Name = "btnEmail"
+        Me.btnEmail.Size = New System.Drawing.Size(110, 27)
+        Me.btnEmail.TabIndex = 12
+        Me.btnEmail.Text = "Send as Email"
+        Me.btnEmail.UseVisualStyleBackColor = False
         '
         'ofdLogo
         '
@@ -706,7 +706,7 @@ Partial Class fCertPrint
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(219, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(81, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(905, 413)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnEmail)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnPDF)
         Me.Controls.Add(Me.btnPrint)
@@ -779,7 +779,7 @@ Partial Class fCertPrint
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents btnPDF As System.Windows.Forms.Button
     Friend WithEvents btnClose As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnEmail As System.Windows.Forms.Button
     Friend WithEvents Label8 As System.Windows.Forms.Label
     Friend WithEvents rbCustomLogo As System.Windows.Forms.RadioButton
     Friend WithEvents btnSetLogo As System.Windows.Forms.Button

@@ -1325,7 +1325,7 @@ Public Class fCertPrint
     ''' Relies on GenerateReport having just written Certificate.pdf to this exact path before it is
     ''' attached.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnEmail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEmail.Click
         GenerateReport(True, False)
 
         Dim sendPDF As New SendFileTo.MAPI

@@ -48,7 +48,7 @@ Partial Class fHunterInfo
         Me.PrintOnCertificateToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ViewLargerImageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ttImage = New System.Windows.Forms.ToolTip(Me.components)
-        Me.Label11 = New System.Windows.Forms.Label()
+        Me.lblAddPicture = New System.Windows.Forms.Label()
         Me.cboClassification = New System.Windows.Forms.ComboBox()
         Me.Label10 = New System.Windows.Forms.Label()
         Me.mnuImageAction.SuspendLayout()
@@ -239,20 +239,20 @@ Partial Class fHunterInfo
         '
         Me.ttImage.IsBalloon = True
         '
-        'Label11
+        'lblAddPicture
         '
-        Me.Label11.AutoSize = True
-        Me.Label11.BackColor = System.Drawing.Color.Transparent
-        Me.Label11.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.Label11.Font = New System.Drawing.Font("Verdana", 8.25!, CType(((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic) _
+        Me.lblAddPicture.AutoSize = True
+        Me.lblAddPicture.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddPicture.Cursor = System.Windows.Forms.Cursors.Hand
+        Me.lblAddPicture.Font = New System.Drawing.Font("Verdana", 8.25!, CType(((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic) _
                 Or System.Drawing.FontStyle.Underline), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.Label11.Location = New System.Drawing.Point(12, 294)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(80, 13)
-        Me.Label11.TabIndex = 21
-        Me.Label11.Text = "Add Picture"
-        Me.ttImage.SetToolTip(Me.Label11, resources.GetString("Label11.ToolTip"))
+        Me.lblAddPicture.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(192, Byte), Integer))
+        Me.lblAddPicture.Location = New System.Drawing.Point(12, 294)
+        Me.lblAddPicture.Name = "lblAddPicture"
+        Me.lblAddPicture.Size = New System.Drawing.Size(80, 13)
+        Me.lblAddPicture.TabIndex = 21
+        Me.lblAddPicture.Text = "Add Picture"
+        Me.ttImage.SetToolTip(Me.lblAddPicture, resources.GetString("lblAddPicture.ToolTip"))
         '
         'cboClassification
         '
@@ -279,7 +279,7 @@ Partial Class fHunterInfo
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(219, Byte), Integer), CType(CType(186, Byte), Integer), CType(CType(81, Byte), Integer))
         Me.ClientSize = New System.Drawing.Size(691, 513)
         Me.ControlBox = False
-        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.lblAddPicture)
         Me.Controls.Add(Me.cboClassification)
         Me.Controls.Add(Me.Label10)
         Me.Controls.Add(Me.txtStory)
@@ -335,5 +335,5 @@ Partial Class fHunterInfo
     Friend WithEvents ViewLargerImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cboClassification As System.Windows.Forms.ComboBox
     Friend WithEvents Label10 As System.Windows.Forms.Label
-    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblAddPicture As System.Windows.Forms.Label
 End Class

@@ -269,7 +269,7 @@ Public Class fHunterInfo
         End If
     End Sub
 
-    Private Sub ToolTip1_Popup(ByVal sender As Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ttImage.Popup
+    Private Sub ttImage_Popup(ByVal sender As Object, ByVal e As System.Windows.Forms.PopupEventArgs) Handles ttImage.Popup
 
     End Sub
 
@@ -292,7 +292,7 @@ Public Class fHunterInfo
 
     End Sub
 
-    Private Sub Label11_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label11.Click
+    Private Sub lblAddPicture_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAddPicture.Click
         Try
             If ofdBrowse.ShowDialog() = DialogResult.OK AndAlso ofdBrowse.FileName <> "" Then
                 Dim sFilename As String = cHunterInfo.AddPhoto(ofdBrowse.FileName)

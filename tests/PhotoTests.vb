@@ -33,7 +33,7 @@ Public Class PhotoTests
                                     entry.txtWeapon.Text = "Bow"
                                     entry.btnContinue.PerformClick()
                                 End Sub
-                   Ui.Raise(main.Label11, "OnClick", EventArgs.Empty)
+                   Ui.Raise(main.lblMoreInfo, "OnClick", EventArgs.Empty)
                    Assert.Equal(New Drawing.Size(40, 30), fullSize)
                    Assert.False(IO.File.Exists(sPhoto))
                    Assert.Equal("Bow", main.lblWeaponUsed.Text)
@@ -59,7 +59,7 @@ Public Class PhotoTests
                                     Assert.Equal(sFirst, cHunterInfo.GetCertPhoto)
                                     entry.btnContinue.PerformClick()
                                 End Sub
-                   Ui.Raise(main.Label11, "OnClick", EventArgs.Empty)
+                   Ui.Raise(main.lblMoreInfo, "OnClick", EventArgs.Empty)
                    Assert.Equal({"Are you sure you want to delete the image?"}, Ui.Shown)
                    main.Dispose()
                End Sub)

@@ -90,7 +90,7 @@ Public Class ReportTests
                    Ui.OnModal = Sub(f As Form)
                                     Dim cert As fCertPrint = CType(f, fCertPrint)
                                     Ui.Raise(cert.chkSCITypical, "OnClick", EventArgs.Empty)
-                                    cert.Button1.PerformClick()
+                                    cert.btnEmail.PerformClick()
                                     cert.btnClose.PerformClick()
                                 End Sub
                    main.btnPrint.PerformClick()
