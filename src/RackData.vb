@@ -257,7 +257,7 @@ Public Class RackData
         Dim nBTR As Double
         Dim nPercent As Double
         Dim nBTRS As Double
-        Dim nBTRO As String
+        Dim sBTRClass As String
 
         Dim dBeam As Double
         Dim dMainBeamDiff As Double
@@ -393,7 +393,7 @@ Public Class RackData
         nBTRS = nBTR + m_Spread
 
         'Determine Typical Object
-        nBTRO = ""
+        sBTRClass = ""
 
         ' The class depends on non-typical length as a percentage of BTR. For example, 6 in. of
         ' non-typicals on a 120 in. BTR is 5%, which is TYPICAL. A zero BTR leaves the class
@@ -404,25 +404,25 @@ Public Class RackData
             If nPercent < 1 Then
                 ' The label shows the raw ratio formatted as a percent, not the already scaled
                 ' nPercent.
-                nBTRO = "PERFECT (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
+                sBTRClass = "PERFECT (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
             ElseIf nPercent >= 1 And nPercent <= 5.5 Then
-                nBTRO = "TYPICAL (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
+                sBTRClass = "TYPICAL (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
             ElseIf nPercent > 5.5 And nPercent <= 10 Then
-                nBTRO = "SEMI-IRREGULAR (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
+                sBTRClass = "SEMI-IRREGULAR (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
 
             ElseIf nPercent > 10 Then
-                nBTRO = "IRREGULAR (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
+                sBTRClass = "IRREGULAR (" + Format((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBTR, "percent") + ")"
             End If
         Else
-            nBTRO = ""
+            sBTRClass = ""
         End If
 
         ' Save data
         C_BTR = nBTR
         C_BTRS = nBTRS
-        C_BTRClass = nBTRO
+        C_BTRClass = sBTRClass
 
     End Sub
 
@@ -520,14 +520,14 @@ Public Class RackData
         Dim nBaseTypical As Double
         Dim nBaseNonTypical As Double
         Dim dLeftCircumference As Double
-        Dim dNonTypDiffNum As Double
         Dim dLeftNonTypTinesTotal As Double
+        Dim dLeftNonTypTine As Double
         Dim dLeftTypTinesNum As Double
         Dim dLeftTypTinesTotal As Double
-        Dim nMooselessAdd As Int64
+        Dim nMooseTineBonus As Int64
         Dim dRightCircumference As Double
-        Dim dNonTypDiffTotal As Double
         Dim dRightNonTypTinesTotal As Double
+        Dim dRightNonTypTine As Double
         Dim dRightTypTinesNum As Double
         Dim dRightTypTinesTotal As Double
 
@@ -584,21 +584,19 @@ Public Class RackData
         ' Unlike the typical count, each side's non-typical point counts separately, so a pair
         ' with both sides measured adds 2.
         For nIndex = 1 To 50
-            dLeftNonTypTinesTotal = GetItem(RackItemType.NonTypicalTine, nIndex, RackSide.Left, False)
-            dRightNonTypTinesTotal = GetItem(RackItemType.NonTypicalTine, nIndex, RackSide.Right, False)
+            dLeftNonTypTine = GetItem(RackItemType.NonTypicalTine, nIndex, RackSide.Left, False)
+            dRightNonTypTine = GetItem(RackItemType.NonTypicalTine, nIndex, RackSide.Right, False)
 
-            If dRightNonTypTinesTotal > 0 Then
+            If dRightNonTypTine > 0 Then
                 nNonTypTineCount += 1
             End If
 
-            If dLeftNonTypTinesTotal > 0 Then
+            If dLeftNonTypTine > 0 Then
                 nNonTypTineCount += 1
             End If
 
-            ' Despite the names, dNonTypDiffNum sums the left non-typical lengths and
-            ' dNonTypDiffTotal the right ones.
-            dNonTypDiffNum += dLeftNonTypTinesTotal
-            dNonTypDiffTotal += dRightNonTypTinesTotal
+            dLeftNonTypTinesTotal += dLeftNonTypTine
+            dRightNonTypTinesTotal += dRightNonTypTine
         Next nIndex
 
         ' The gross scores use the full inside spread as entered, not the capped spread.
@@ -608,7 +606,7 @@ Public Class RackData
 
         ' STEP 4: Add totals together
         nBS = nBC
-        nBCS = nBC + dNonTypDiffNum + dNonTypDiffTotal
+        nBCS = nBC + dLeftNonTypTinesTotal + dRightNonTypTinesTotal
 
 
         'STEP 5 Calculate Boone and Crockett style
@@ -618,23 +616,23 @@ Public Class RackData
         nBC = nBC + dTypTinesTotal + dCircumferenceTotal
 
         'Net typical: deduct the differences and the non-typicals
-        nBaseTypical = nBC - dTypDiffTotal - dNonTypDiffNum - dNonTypDiffTotal
+        nBaseTypical = nBC - dTypDiffTotal - dLeftNonTypTinesTotal - dRightNonTypTinesTotal
 
         'Net non-typical: add the non-typicals and deduct the differences
-        nBaseNonTypical = nBC + dNonTypDiffNum + dNonTypDiffTotal - dTypDiffTotal
+        nBaseNonTypical = nBC + dLeftNonTypTinesTotal + dRightNonTypTinesTotal - dTypDiffTotal
 
         'Moose add the numbers of the tines to the score
         If sSpecies.ToLower = "moose" Then
-            nMooselessAdd = CLng(GetTypicalTineCount + GetNonTypicalTineCount)
+            nMooseTineBonus = CLng(GetTypicalTineCount + GetNonTypicalTineCount)
         Else
-            nMooselessAdd = 0
+            nMooseTineBonus = 0
         End If
 
         ' Save data
-        C_BC_GrossTypical = nBS + nMooselessAdd
-        C_BC_GrossNonTypical = nBCS + nMooselessAdd
-        C_BC_NetTypical = nBaseTypical + nMooselessAdd
-        C_BC_NetNonTypical = nBaseNonTypical + nMooselessAdd
+        C_BC_GrossTypical = nBS + nMooseTineBonus
+        C_BC_GrossNonTypical = nBCS + nMooseTineBonus
+        C_BC_NetTypical = nBaseTypical + nMooseTineBonus
+        C_BC_NetNonTypical = nBaseNonTypical + nMooseTineBonus
 
         ' Each share is of the gross non-typical total before the moose bonus and is rounded to a
         ' whole percent. The spread shown is the full inside spread.
@@ -647,8 +645,8 @@ Public Class RackData
 
         sPercentages2 = "Typical Tines: " & RackFunctions.ConvertDoubleToString(dRightTypTinesTotal + dLeftTypTinesTotal) & " in. "
         sPercentages2 += FormatPercent((dRightTypTinesTotal + dLeftTypTinesTotal) / nBCS, 0)
-        sPercentages2 = sPercentages2 + "     Non Typical Tines: " & RackFunctions.ConvertDoubleToString(dNonTypDiffNum + dNonTypDiffTotal) & " in. "
-        sPercentages2 += FormatPercent((dNonTypDiffNum + dNonTypDiffTotal) / nBCS, 0)
+        sPercentages2 = sPercentages2 + "     Non Typical Tines: " & RackFunctions.ConvertDoubleToString(dLeftNonTypTinesTotal + dRightNonTypTinesTotal) & " in. "
+        sPercentages2 += FormatPercent((dLeftNonTypTinesTotal + dRightNonTypTinesTotal) / nBCS, 0)
 
     End Sub
 

@@ -29,10 +29,10 @@ Imports System.Configuration.Install
         components = New System.ComponentModel.Container()
     End Sub
 
-    Private WithEvents myProcess1 As New System.Diagnostics.Process()
-    Private WithEvents myProcess As New System.Diagnostics.Process()
-    Private elapsedTime1 As Integer
-    Private eventHandled1 As Boolean
+    Private WithEvents objDatabaseSetup As New System.Diagnostics.Process()
+    Private WithEvents objDriverSetup As New System.Diagnostics.Process()
+    Private nElapsedTime As Integer
+    Private bDriverSetupExited As Boolean
 
     Public Event Exited As EventHandler
 
@@ -49,51 +49,51 @@ Imports System.Configuration.Install
     End Sub
 
     Private Sub RackInstaller_AfterInstall(ByVal sender As System.Object, ByVal e As System.Configuration.Install.InstallEventArgs) Handles Me.AfterInstall
-        Dim myString1, myString2 As String
+        Dim sDatabaseSetup, sDriverSetup As String
         Dim i As Integer
-        Dim myString As String = Assembly.GetExecutingAssembly.Location()
-        myString1 = "AccessDatabaseEngine.exe"
-        myString2 = "drivers\CP210xVCPInstaller.exe"
-        elapsedTime1 = 0
-        eventHandled1 = False
+        Dim sInstallFolder As String = Assembly.GetExecutingAssembly.Location()
+        sDatabaseSetup = "AccessDatabaseEngine.exe"
+        sDriverSetup = "drivers\CP210xVCPInstaller.exe"
+        nElapsedTime = 0
+        bDriverSetupExited = False
         ' Cut the assembly path back to its folder so both installers resolve beside it, e.g.
         ' "C:\Rack\Caldario.exe" becomes "C:\Rack".
-        i = myString.LastIndexOf(IO.Path.DirectorySeparatorChar)
-        myString = myString.Substring(0, i)
+        i = sInstallFolder.LastIndexOf(IO.Path.DirectorySeparatorChar)
+        sInstallFolder = sInstallFolder.Substring(0, i)
 
         Try
-            Dim myForm2 As New fStatus()
-            myForm2.SetStatus("Installing the communication drivers. Please wait...")
-            myForm2.Show()
+            Dim objStatus As New fStatus()
+            objStatus.SetStatus("Installing the communication drivers. Please wait...")
+            objStatus.Show()
             ' Lets the status form paint before this thread blocks in the wait loop.
             System.Windows.Forms.Application.DoEvents()
-            myProcess.StartInfo.FileName = myString & "\" & myString2
-            myProcess.StartInfo.Arguments = ""
+            objDriverSetup.StartInfo.FileName = sInstallFolder & "\" & sDriverSetup
+            objDriverSetup.StartInfo.Arguments = ""
             ' Without this, Exited is never raised and the loop always runs to its full
             ' timeout.
-            myProcess.EnableRaisingEvents = True
-            myProcess.Start()
+            objDriverSetup.EnableRaisingEvents = True
+            objDriverSetup.Start()
 
             ' Counts sleep time only, 300 polls of 100 ms. After about 30 seconds the database
             ' step starts even if the driver setup is still open.
-            Do While eventHandled1 = False
-                elapsedTime1 += 100
+            Do While bDriverSetupExited = False
+                nElapsedTime += 100
 
-                If elapsedTime1 > 30000 Then
+                If nElapsedTime > 30000 Then
                     Exit Do
                 End If
 
                 Threading.Thread.Sleep(100)
 
             Loop
-            myForm2.Dispose()
-            myForm2 = Nothing
+            objStatus.Dispose()
+            objStatus = Nothing
             MsgBox("The database drivers will now be installed in the background. Please allow up to 5 minutes before using the Caldario software.")
-            myProcess1.StartInfo.FileName = myString & "\" & myString1
-            myProcess1.StartInfo.Arguments = "/quiet"
-            myProcess1.EnableRaisingEvents = True
+            objDatabaseSetup.StartInfo.FileName = sInstallFolder & "\" & sDatabaseSetup
+            objDatabaseSetup.StartInfo.Arguments = "/quiet"
+            objDatabaseSetup.EnableRaisingEvents = True
             ' Not waited on, so the handler returns while the database engine installs.
-            myProcess1.Start()
+            objDatabaseSetup.Start()
         Catch ex As Exception
             ' Errors are shown but not rethrown.
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -102,8 +102,8 @@ Imports System.Configuration.Install
 
 #Region " Shell Exited Events "
 
-    Private Sub myProcess_Exited(ByVal sender As Object, ByVal e As System.EventArgs) Handles myProcess.Exited
-        eventHandled1 = True
+    Private Sub objDriverSetup_Exited(ByVal sender As Object, ByVal e As System.EventArgs) Handles objDriverSetup.Exited
+        bDriverSetupExited = True
     End Sub
 
 #End Region

@@ -1045,15 +1045,15 @@ Public Class fCertPrint
 
             gridReportData.Table = CreateDetailDataSet(scoresDisplayed)
 
-            Dim bTemp As Drawing.Image
+            Dim imgCertPhoto As Drawing.Image
             Dim sPicture As String
 
             sPicture = ""
             ' The certificate photo is built at 370 wide by 290 high and written to CertPic.jpg.
             ' The report receives that path only when an image was produced and the file exists;
             ' otherwise it receives an empty string.
-            bTemp = GetCertPicture(290, 370, My.MySettings.Default.DBLocation & "\" & "CertPic.jpg")
-            If Not bTemp Is Nothing Then
+            imgCertPhoto = GetCertPicture(290, 370, My.MySettings.Default.DBLocation & "\" & "CertPic.jpg")
+            If Not imgCertPhoto Is Nothing Then
                 If System.IO.File.Exists(My.MySettings.Default.DBLocation & "\" & "CertPic.jpg") Then
                     sPicture = My.MySettings.Default.DBLocation & "\" & "CertPic.jpg"
                 End If
@@ -1436,7 +1436,7 @@ Public Class fCertPrint
             gsCurrentDB = "Caldario.mdb"
             Dim sSQL As String
             Dim clsData As clsDataAccess
-            Dim bAffected As Integer
+            Dim iAffected As Integer
             ' Booleans concatenate as True/False text, e.g. "Update tblCertScores set BTR = True,
             ' SCITypical = False ...".
             sSQL = "Update tblCertScores set BTR = " & Me.chkBTR.Checked
@@ -1450,11 +1450,11 @@ Public Class fCertPrint
             sSQL = sSQL & " Where Species = '" & cHunterInfo.Species.Replace("'", "''") & "'"
             clsData = New clsDataAccess
 
-            bAffected = clsData.ExecuteStatement(sSQL)
+            iAffected = clsData.ExecuteStatement(sSQL)
 
             ' Zero rows updated means the species has no saved row yet, so one is inserted with
             ' the same values.
-            If bAffected = 0 Then
+            If iAffected = 0 Then
                 'Need to insert the Species
                 sSQL = "Insert into tblCertScores(Species,BTR,SCITypical,SCINonTypical,BCGrTypical,BCGrNonTypical, BCNetTypical, BCNetNonTypical)"
 
@@ -1469,9 +1469,9 @@ Public Class fCertPrint
                 sSQL = sSQL & ", " & Me.chkBandCNetNonTypical.Checked
                 sSQL = sSQL & ")"
 
-                bAffected = clsData.ExecuteStatement(sSQL)
+                iAffected = clsData.ExecuteStatement(sSQL)
 
-                If bAffected = 0 Then
+                If iAffected = 0 Then
                     handleError("The system could not save the defaults for the certificate scores.")
                 End If
             End If

@@ -141,7 +141,7 @@ Public Class fEditLists
 
         Try
             If Not bFilling Then
-                Dim dr As Integer
+                Dim iResult As Integer
 
                 cDataAccess = New clsDataAccess
                 ' A blank ID cell marks a new grid row, which is inserted. Otherwise the record
@@ -150,15 +150,15 @@ Public Class fEditLists
                 If Convert.ToString(dgCategory.Rows(e.RowIndex).Cells(0).Value) = "" Then
                     ' e.ColumnIndex is the edited cell. The only visible column here is the name
                     ' in column 1.
-                    dr = cDataAccess.ExecuteStatement("Insert into tblCategory (Category) values ('" & CType(dgCategory.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
+                    iResult = cDataAccess.ExecuteStatement("Insert into tblCategory (Category) values ('" & CType(dgCategory.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
                 Else
-                    dr = cDataAccess.ExecuteStatement("Update tblCategory set Category = '" & dgCategory.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgCategory.Rows(e.RowIndex).Cells(0).Value.ToString))
+                    iResult = cDataAccess.ExecuteStatement("Update tblCategory set Category = '" & dgCategory.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgCategory.Rows(e.RowIndex).Cells(0).Value.ToString))
                 End If
                 cDataAccess.Dispose()
                 cDataAccess = Nothing
                 ' A result of 0 means no record was written. The typed value stays in the grid
                 ' without a reload.
-                If dr = 0 Then
+                If iResult = 0 Then
                     MsgBox("The record could not be updated.", vbOKOnly + vbInformation, "Caldario")
                 Else
                     ' The reload gives a newly inserted category its ID, so later edits to it run
@@ -200,16 +200,16 @@ Public Class fEditLists
         '          are deleted by the user
         ' Signature:  dgCategory_UserDeletingRow(version 1, sender, e)
         '================================================
-        Dim dr As Integer
+        Dim iResult As Integer
 
         Try
             ' Declining, or a delete that removes no record, sets e.Cancel. The row then stays in
             ' the grid, matching the table.
             If MsgBox("Are you sure you want to delete the record?", vbYesNo, "Caldario") = vbYes Then
                 cDataAccess = New clsDataAccess
-                dr = cDataAccess.ExecuteStatement("Delete from tblCategory where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                iResult = cDataAccess.ExecuteStatement("Delete from tblCategory where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
                 cDataAccess.Dispose()
-                If dr = 0 Then
+                If iResult = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True
                 End If
@@ -236,7 +236,7 @@ Public Class fEditLists
         '   Called by: System
         ' =======================================================================
 
-        Dim bTemp, bTemp2, bTemp3, iResult As Integer
+        Dim iBandC, iBTR, iSCI, iResult As Integer
         Dim sSpecies As String
 
 
@@ -262,31 +262,28 @@ Public Class fEditLists
                     ' translate the boolean cell values into numeric 1/0 for entry into
                     ' the tblSpecies table
                     If values(2).ToString = "" Then
-                        bTemp2 = 0
+                        iBTR = 0
                     ElseIf CType(values(2), Boolean) Then
-                        bTemp2 = 1
+                        iBTR = 1
                     Else
-                        bTemp2 = 0
+                        iBTR = 0
                     End If
 
-                    ' Cell 3 feeds bTemp3 and is saved as SCI.
                     If values(3).ToString = "" Then
-                        bTemp3 = 0
+                        iSCI = 0
                     ElseIf CType(values(3), Boolean) Then
-                        bTemp3 = 1
+                        iSCI = 1
                     Else
-                        bTemp3 = 0
+                        iSCI = 0
                     End If
 
 
-                    ' Cell 4 feeds bTemp and is saved as BandC. The variable order differs from
-                    ' the column order, so match them by cell index.
                     If values(4).ToString = "" Then
-                        bTemp = 0
+                        iBandC = 0
                     ElseIf CType(values(4), Boolean) Then
-                        bTemp = 1
+                        iBandC = 1
                     Else
-                        bTemp = 0
+                        iBandC = 0
                     End If
 
 
@@ -306,9 +303,9 @@ Public Class fEditLists
                     If Convert.ToString(dgSpecies.Rows(e.RowIndex).Cells(0).Value) = "" Then
                         ' Each single quote in the name is doubled so it stays inside the SQL
                         ' string literal. For example, Dall's sheep is sent as 'Dall''s sheep'.
-                        iResult = cDataAccess.ExecuteStatement("Insert into tblSpecies (Species,BTR,SCI,BandC) values ('" & sSpecies.Replace("'", "''") & "'," & bTemp2 & ", " & bTemp3 & ", " & bTemp & ")")
+                        iResult = cDataAccess.ExecuteStatement("Insert into tblSpecies (Species,BTR,SCI,BandC) values ('" & sSpecies.Replace("'", "''") & "'," & iBTR & ", " & iSCI & ", " & iBandC & ")")
                     Else
-                        iResult = cDataAccess.ExecuteStatement("Update tblSpecies set Species = '" & sSpecies.Replace("'", "''") & "', BTR = " & bTemp2 & ", SCI = " & bTemp3 & ", BandC = " & bTemp & " where ID = " & Convert.ToInt32(dgSpecies.Rows(e.RowIndex).Cells(0).Value.ToString))
+                        iResult = cDataAccess.ExecuteStatement("Update tblSpecies set Species = '" & sSpecies.Replace("'", "''") & "', BTR = " & iBTR & ", SCI = " & iSCI & ", BandC = " & iBandC & " where ID = " & Convert.ToInt32(dgSpecies.Rows(e.RowIndex).Cells(0).Value.ToString))
                     End If
                     cDataAccess.Dispose()
                     cDataAccess = Nothing
@@ -380,16 +377,16 @@ Public Class fEditLists
         '                        called automatically by the system
         ' ==================================================================
 
-        Dim dr As Integer
+        Dim iResult As Integer
 
         Try
             If MsgBox("Are you sure you want to delete the record?", vbYesNo, "Caldario") = vbYes Then
                 cDataAccess = New clsDataAccess
                 ' The grid row is removed only after its tblSpecies record is deleted. If no
                 ' record was removed, the row is kept.
-                dr = cDataAccess.ExecuteStatement("Delete from tblSpecies where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                iResult = cDataAccess.ExecuteStatement("Delete from tblSpecies where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
                 cDataAccess.Dispose()
-                If dr = 0 Then
+                If iResult = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True
                 End If
@@ -412,18 +409,18 @@ Public Class fEditLists
 
         Try
             If Not bFilling Then
-                Dim dr As Integer
+                Dim iResult As Integer
 
                 cDataAccess = New clsDataAccess
 
                 If Convert.ToString(dgClassification.Rows(e.RowIndex).Cells(0).Value) = "" Then
-                    dr = cDataAccess.ExecuteStatement("Insert into tblClassification (Classification) values ('" & CType(dgClassification.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
+                    iResult = cDataAccess.ExecuteStatement("Insert into tblClassification (Classification) values ('" & CType(dgClassification.Rows(e.RowIndex).DataBoundItem, DataRowView)(e.ColumnIndex).ToString.Replace("'", "''") & "')")
                 Else
-                    dr = cDataAccess.ExecuteStatement("Update tblClassification set Classification = '" & dgClassification.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgClassification.Rows(e.RowIndex).Cells(0).Value.ToString))
+                    iResult = cDataAccess.ExecuteStatement("Update tblClassification set Classification = '" & dgClassification.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString.Replace("'", "''") & "' where ID = " & Convert.ToInt32(dgClassification.Rows(e.RowIndex).Cells(0).Value.ToString))
                 End If
                 cDataAccess.Dispose()
                 cDataAccess = Nothing
-                If dr = 0 Then
+                If iResult = 0 Then
                     MsgBox("The record could not be updated.", vbOKOnly + vbInformation, "Caldario")
                 Else
                     ' The reload gives a newly inserted classification its ID, so later edits to
@@ -458,16 +455,16 @@ Public Class fEditLists
         '          are deleted by the user
         ' Signature:  dgClassification_UserDeletingRow(version 1, sender, e)
         '================================================
-        Dim dr As Integer
+        Dim iResult As Integer
 
         Try
             If MsgBox("Are you sure you want to delete the record?", vbYesNo, "Caldario") = vbYes Then
                 cDataAccess = New clsDataAccess
                 ' The grid row is removed only when a tblClassification record was actually
                 ' deleted.
-                dr = cDataAccess.ExecuteStatement("Delete from tblClassification where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
+                iResult = cDataAccess.ExecuteStatement("Delete from tblClassification where ID = " & Convert.ToInt32(e.Row.Cells(0).Value))
                 cDataAccess.Dispose()
-                If dr = 0 Then
+                If iResult = 0 Then
                     MsgBox("The record could not be deleted.", vbOKOnly + vbInformation, "Caldario")
                     e.Cancel = True
                 End If

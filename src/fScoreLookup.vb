@@ -8,8 +8,8 @@ Public Class fScoreLookup
     Private dsList As DataSet
     Private Sub SetRecordset()
         Try
-            Dim ds As clsDataAccess
-            ds = New clsDataAccess
+            Dim da As clsDataAccess
+            da = New clsDataAccess
             Dim strSQL As String
             Dim WhereStatement As String = ""
             If txtHunterName.Text <> "" Then
@@ -54,7 +54,7 @@ Public Class fScoreLookup
             strSQL = strSQL & WhereStatement
             strSQL = strSQL & " order by HunterName ASC, HarvestDate Desc "
 
-            dsList = ds.ExecuteReturnDataset(strSQL, "List")
+            dsList = da.ExecuteReturnDataset(strSQL, "List")
             dgList.DataSource = dsList.Tables("List")
 
 
