@@ -146,7 +146,7 @@ Public Class CaldarioCommunication
                         iCheckSum = iCheckSum + (Not (dbl)) + 1
                     Next
                     For iCounter = 0 To sTmp.Length - 1
-                        dbl = sTmp.ToString.Substring(iCounter, 1)
+                        dbl = sTmp.Substring(iCounter, 1)
                         iCheckSum = iCheckSum + dbl
                     Next
                     If iCheckSum = 0 Then

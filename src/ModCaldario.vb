@@ -1,7 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports Microsoft.VisualBasic.ControlChars
 Imports Microsoft.Win32
 Imports Microsoft.Win32.Registry
 
@@ -66,9 +65,7 @@ Public Module ModCaldario
         Dim uHandle As Long
         Dim snString(CP210x_MAX_SERIAL_STRLEN) As Byte
         Dim retCode As Integer
-        Dim sTemp As String = CrLf
-        Dim i As Object
-        Dim sSerialNumber As String = ""
+        Dim i As Integer
         Dim sPortNum As String = ""
         Dim vid, pid, snLength As Long
 
@@ -117,7 +114,7 @@ Public Module ModCaldario
         'Convert an ANSI character byte array to a VB string
         '----------------------------------------------------------
         Dim sString As String
-        Dim j As Object
+        Dim j As Integer
         sString = ""
         For j = 0 To ConvertLength - 1
             sString = sString & Chr(ConvertArray(j))

@@ -259,24 +259,16 @@ Public Class RackData
         Dim nBTRS As Double
         Dim sBTRClass As String
 
-        Dim dBeam As Double
-        Dim dMainBeamDiff As Double
         Dim dCircumferenceTotal As Double
-        Dim dCircumferenceDiff As Double
-        Dim dTypDiffTotal As Double
         Dim dLeftCircumference As Double
         Dim dLeftNonTypTinesTotal As Double
         Dim dLeftTine As Double
         Dim dLeftTypTinesTotal As Double
-        Dim dLeftSideTypDiff As Double
         Dim dNonTypTinesTotal As Double
         Dim dRightCircumference As Double
         Dim dRightNonTypTinesTotal As Double
         Dim dRightTine As Double
         Dim dRightTypTinesTotal As Double
-        Dim dRightSideTypDiff As Double
-
-        Dim nBeam As Double = m_Spread
 
         nLeftSideTotal = 0
         nRightSideTotal = 0
@@ -288,13 +280,6 @@ Public Class RackData
 
         Dim dTypTinesTotal As Double
         Dim dBeamTotal As Double = GetItem(RackItemType.Beam, 0, RackSide.Right, False) + GetItem(RackItemType.Beam, 0, RackSide.Left, False)
-        dTypDiffTotal = Math.Abs(GetItem(RackItemType.Beam, 0, RackSide.Right, False) - GetItem(RackItemType.Beam, 0, RackSide.Left, False))
-
-        dBeam = dBeamTotal
-        dMainBeamDiff = dTypDiffTotal
-
-        dLeftSideTypDiff = 0
-        dRightSideTypDiff = 0
 
         nTypTineCount = 0
         nLeftTineCount = 0
@@ -320,27 +305,13 @@ Public Class RackData
 
             If dLeftTine > 0 Then nLeftTineCount += 1
 
-            'Increment Typical Diff
-            dTypDiffTotal += Math.Abs(dRightTine - dLeftTine)
-
             'Increment Typical Totals
             dRightTypTinesTotal += dRightTine
             dLeftTypTinesTotal += dLeftTine
 
-            'Determine Velvet sides
-            If (dRightTine < dLeftTine) Then
-                'Left Side Velvet - Increase Left Totals
-                dLeftSideTypDiff += Math.Abs(dRightTine - dLeftTine)
-            Else
-                'Right Side Velvet - Increase Right Totals
-                dRightSideTypDiff += Math.Abs(dRightTine - dLeftTine)
-            End If
-
         Next nIndex
 
         dTypTinesTotal = dRightTypTinesTotal + dLeftTypTinesTotal
-
-        dRightSideTypDiff = dTypDiffTotal
 
         'Tally up all of the Circumference Tines
         For nIndex = 1 To 4
@@ -358,10 +329,6 @@ Public Class RackData
             If nIndex > 1 AndAlso (dRightCircumference > 0 Or dLeftCircumference > 0) Then
                 bSimpleHorn = False
             End If
-
-            'Increment Circumference Difference
-            dTypDiffTotal += Math.Abs(dRightCircumference - dLeftCircumference)
-            dCircumferenceDiff += Math.Abs(dRightCircumference - dLeftCircumference)
         Next nIndex
 
 

@@ -7,7 +7,7 @@ Option Strict Off
 Public Class RackTines
     Private m_Right As Double = 0.0
     Private m_Left As Double = 0.0
-    Private m_Index As Double = 0.0
+    Private m_Index As Integer = 0
 
 #Region " Properties "
 
@@ -16,8 +16,7 @@ Public Class RackTines
             m_Index = Value
         End Set
         Get
-            ' The setter only accepts Integer, so CInt returns the stored value unchanged.
-            Return CInt(m_Index)
+            Return m_Index
         End Get
     End Property ' Index
 

@@ -26,7 +26,7 @@ Public Class fCertPrint
 
             Me.lblBGColor.BackColor = My.MySettings.Default.CertBGColor
             Me.lblTXTColor.BackColor = My.MySettings.Default.CertTxtColor
-            Me.lblFont.Text = My.MySettings.Default.CertFont.FontFamily.Name.ToString & ", Size: " & My.MySettings.Default.CertFont.Size.ToString
+            Me.lblFont.Text = My.MySettings.Default.CertFont.FontFamily.Name & ", Size: " & My.MySettings.Default.CertFont.Size.ToString
             Me.lblFont.Font = My.MySettings.Default.CertFont
 
             ' An unrecognised TemplateGraphic leaves the designer default, the Caldario logo,
@@ -203,8 +203,6 @@ Public Class fCertPrint
                 odsScores = clsData.ExecuteReturnDataset("Select BTR,SCI,BandC from tblSpecies where Species = '" & cHunterInfo.Species.Replace("'", "''") & "'", "Species")
                 clsData.Dispose()
                 clsData = Nothing
-
-                Dim y As Integer = 1
 
                 If odsScores.Tables.Count > 0 Then
                     If odsScores.Tables("Species").Rows.Count > 0 Then
@@ -408,7 +406,7 @@ Public Class fCertPrint
 
             My.MySettings.Default.Save()
 
-            Me.lblFont.Text = My.MySettings.Default.CertFont.Name.ToString & ", Size: " & My.MySettings.Default.CertFont.Size.ToString
+            Me.lblFont.Text = My.MySettings.Default.CertFont.Name & ", Size: " & My.MySettings.Default.CertFont.Size.ToString
             Me.lblFont.Font = My.MySettings.Default.CertFont
         Catch ex As Exception
             Call handleError(ex)
@@ -596,8 +594,8 @@ Public Class fCertPrint
             ' (19,38) is layout 1 and becomes 3; photo at X 19 any other Y is layout 2 and becomes
             ' 4; photo at X 240 and Y 38 is layout 3 and becomes 1; otherwise layout 4 becomes 2.
             ' If X is neither value, the stored layout is saved unchanged.
-            If Me.lblPhoto.Location.X.ToString = "19" Then
-                If Me.lblPhoto.Location.Y.ToString = "38" Then
+            If Me.lblPhoto.Location.X = 19 Then
+                If Me.lblPhoto.Location.Y = 38 Then
                     My.MySettings.Default.TemplateLayout = "3"
                 Else
                     My.MySettings.Default.TemplateLayout = "4"
@@ -605,8 +603,8 @@ Public Class fCertPrint
             End If
 
 
-            If Me.lblPhoto.Location.X.ToString = "240" Then
-                If Me.lblPhoto.Location.Y.ToString = "38" Then
+            If Me.lblPhoto.Location.X = 240 Then
+                If Me.lblPhoto.Location.Y = 38 Then
                     My.MySettings.Default.TemplateLayout = "1"
                 Else
                     My.MySettings.Default.TemplateLayout = "2"
@@ -629,8 +627,8 @@ Public Class fCertPrint
         Try
             ' Vertical swap keeps the photo on its side: 1 and 2 trade places, 3 and 4 trade
             ' places. The same position test as the left/right swap applies.
-            If Me.lblPhoto.Location.X.ToString = "19" Then
-                If Me.lblPhoto.Location.Y.ToString = "38" Then
+            If Me.lblPhoto.Location.X = 19 Then
+                If Me.lblPhoto.Location.Y = 38 Then
                     My.MySettings.Default.TemplateLayout = "2"
                 Else
                     My.MySettings.Default.TemplateLayout = "1"
@@ -638,8 +636,8 @@ Public Class fCertPrint
             End If
 
 
-            If Me.lblPhoto.Location.X.ToString = "240" Then
-                If Me.lblPhoto.Location.Y.ToString = "38" Then
+            If Me.lblPhoto.Location.X = 240 Then
+                If Me.lblPhoto.Location.Y = 38 Then
                     My.MySettings.Default.TemplateLayout = "4"
                 Else
                     My.MySettings.Default.TemplateLayout = "3"
@@ -1025,9 +1023,6 @@ Public Class fCertPrint
 
             Dim param(5) As ReportParameter
 
-            Dim rack As RackImager = New RackImager
-            Dim bGood As Boolean = False
-
             mainReportData = New DataView
             gridReportData = New DataView
             mainReportData.Table = CreateMainDataSet(cHunterInfo, Me.chkBTR.Checked, Me.chkSCITypical.Checked, Me.chkSCINonTypical.Checked, Me.chkBandCGrTypical.Checked, Me.chkBandCNetTypical.Checked, Me.chkBandCGrNonTypical.Checked, Me.chkBandCNetNonTypical.Checked)
@@ -1061,13 +1056,12 @@ Public Class fCertPrint
                 sPicture = ""
             End If
 
-            param(0) = New ReportParameter("FontName", My.MySettings.Default.CertFont.FontFamily.Name.ToString)
+            param(0) = New ReportParameter("FontName", My.MySettings.Default.CertFont.FontFamily.Name)
             param(1) = New ReportParameter("FontSize", My.MySettings.Default.CertFont.Size)
 
 
             Dim rackSmall As RackImager = New RackImager
             Dim sBackgroundPic As String
-            Dim sBG As Drawing.Image
 
 
 
@@ -1082,9 +1076,6 @@ Public Class fCertPrint
                         handleError("Could not add the logo.")
                     End If
                 End If
-
-
-                sBG = rackSmall.Image
 
 
                 rackSmall.SaveToFile(My.MySettings.Default.DBLocation & "\CertBackground.jpg")
@@ -1124,7 +1115,6 @@ Public Class fCertPrint
                 Dim xReportNode As XmlNodeList = xDoc.ChildNodes
                 Dim xBodyNode As XmlNodeList = Nothing
                 Dim xItemNode As XmlNode
-                Dim xChildNode As XmlNodeList
                 Dim bGoodNode As Boolean
 
                 bGoodNode = False
