@@ -23,11 +23,11 @@ Public Module ModCaldario
     Public Const CP210x_INVALID_HANDLE As Integer = &H1
     Public Const CP210x_INVALID_PARAMETER As Integer = &H2
     Public Const CP210x_DEVICE_IO_FAILED As Integer = &H3
+    Public Const CP210x_MAX_DEVICE_STRLEN As Integer = 256
+    Public Const CP210x_MAX_PRODUCT_STRLEN As Integer = 126
     ''' <summary>
     ''' VB array bounds are inclusive, so snString sized by CP210x_MAX_SERIAL_STRLEN holds 64 bytes.
     ''' </summary>
-    Public Const CP210x_MAX_DEVICE_STRLEN As Integer = 256
-    Public Const CP210x_MAX_PRODUCT_STRLEN As Integer = 126
     Public Const CP210x_MAX_SERIAL_STRLEN As Integer = 63
     Public Const CP210x_MAX_MAXPOWER As Integer = 250
     Public Const INVALID_HANDLE_VALUE As Integer = &H1

@@ -1,7 +1,6 @@
 Option Explicit On
 
 Imports System.Data
-Imports System.Data.SqlClient
 
 Public Class fScoreLookup
 
